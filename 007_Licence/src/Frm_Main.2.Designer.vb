@@ -1,0 +1,56 @@
+Partial Class Frm_Main
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents btn_Fermer As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btn_Rafraichir As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents Group_Outils_Action As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Private WithEvents btn_Assistance As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents btn_Aide As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents pmAssistance As DevExpress.XtraBars.PopupMenu
+    Private WithEvents btn_NetViewser As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents btn_TeamViewer As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents monRibbonControl As DevExpress.XtraBars.Ribbon.RibbonControl
+    Private WithEvents Page_Outils As DevExpress.XtraBars.Ribbon.RibbonPage
+    Private WithEvents btn_CleLogiciel_Transfert As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents btn_CleLogiciel_Restaurer As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents btn_CleLogiciel_Detruire As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents btn_CleUnikeyPro_CreerIni As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents Group_CleUnikeyPro_Actions As DevExpress.XtraBars.Ribbon.RibbonPageGroup
+    Private WithEvents Group_ParametresProtection As DevExpress.XtraEditors.GroupControl
+    Private WithEvents StatusBar2 As DevExpress.XtraBars.Ribbon.RibbonStatusBar
+    Private WithEvents Text_DateDuJour As DevExpress.XtraBars.BarStaticItem
+    Private WithEvents btn_CleLogiciel_Imprimer As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents MonImageCollection_Applications As DevExpress.Utils.ImageCollection
+    Private WithEvents Btn_DemarrerApplication As DevExpress.XtraBars.BarButtonItem
+    Private WithEvents Text_Version As DevExpress.XtraBars.BarStaticItem
+    Private WithEvents Text_Verr_Num As DevExpress.XtraBars.BarStaticItem
+    Private WithEvents Text_Verr_Maj As DevExpress.XtraBars.BarStaticItem
+    Private WithEvents lbl_Serie As DevExpress.XtraEditors.LabelControl
+    Private WithEvents lbl_MiseAJour As DevExpress.XtraEditors.LabelControl
+    Private WithEvents lbl_Etat As DevExpress.XtraEditors.LabelControl
+    Private WithEvents lbl_DateLimite As DevExpress.XtraEditors.LabelControl
+    Private WithEvents txt_Serie As DevExpress.XtraEditors.TextEdit
+    Private WithEvents txt_MiseAJour As DevExpress.XtraEditors.TextEdit
+    Private WithEvents txt_EtatJeton As DevExpress.XtraEditors.TextEdit
+    Private WithEvents txt_DateLimite As DevExpress.XtraEditors.TextEdit
+    Private WithEvents lbl_Info As DevExpress.XtraEditors.LabelControl
+    Private WithEvents TabPage_CleLogiciel As DevExpress.XtraTab.XtraTabPage
+    Private WithEvents TabPage_CleReseau As DevExpress.XtraTab.XtraTabPage
+    Private WithEvents Group_InfosCleReseau As DevExpress.XtraEditors.GroupControl
+    Private WithEvents be_CodeModification As DevExpress.XtraEditors.ButtonEdit
+    Private WithEvents Group_CodeModif As DevExpress.XtraEditors.GroupControl
+    Private WithEvents Group_CleLogiciel_InfosCle As DevExpress.XtraEditors.GroupControl
+    Private WithEvents Memo_InformationsLectureLicence As DevExpress.XtraEditors.MemoEdit
+    Private WithEvents icb_TypeProtection As DevExpress.XtraEditors.ImageComboBoxEdit
+    Private WithEvents lbl_InformationsLecteureCle As DevExpress.XtraEditors.LabelControl
+    Private WithEvents lbl_TypeProtection As DevExpress.XtraEditors.LabelControl
+    Private WithEvents pic_ImageTypeProtection As DevExpress.XtraEditors.PictureEdit
+    Private WithEvents Group_Modules As DevExpress.XtraEditors.GroupControl
+    Private WithEvents TabControl_Informations As DevExpress.XtraTab.XtraTabControl
+    Private WithEvents lbl_InforReseau_Serveur As DevExpress.XtraEditors.LabelControl
+    Private WithEvents lbl_InfoCleReseau_Port As DevExpress.XtraEditors.LabelControl
+    Private WithEvents MonSplitterContainer As DevExpress.XtraEditors.SplitContainerControl
+    Private WithEvents ImageCollection_Type As DevExpress.Utils.ImageCollection
+    Private WithEvents txt_serveur As DevExpress.XtraEditors.TextEdit
+    Private WithEvents txt_Port As DevExpress.XtraEditors.TextEdit
+End Class
