@@ -39,5 +39,31 @@ Public Class FrmPrincipal
         End Select
 
     End Sub
-  
+
+    ''' <summary>
+    ''' Ouvre la synchronisation des contacts Gmail avec les options des paramètres du programme
+    ''' </summary>
+    Private Sub BtnSynchroContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSynchroContact.Click
+        Dim FrmSynchroContact As New Synchronisation_Contact(SkinenCours, Synchronisation_Contact.tModeSynchro.GMail)
+        Dim mesOptions As New Synchronisation_Contact.sOptionsSynchroContactGmail
+
+        With My.Settings
+            mesOptions.login = .OptionsGmail_login
+            mesOptions.Password = .OptionsGmail_Password
+            mesOptions.Delai_Minutes_Entre_Synchro = .OptionsGmail_Delai_Minutes_Entre_Synchro
+            mesOptions.intTimeout = .OptionsGmail_intTimeout
+            mesOptions.ChargerPhotoDansGmail = CType(.OptionsGmail_ChargerPhotoDansGmail, Synchronisation_Contact.tOptionsTransfertImage)
+            mesOptions.ChargerPhotoDansValnenia = CType(.OptionsGmail_ChargerPhotoDansValnenia, Synchronisation_Contact.tOptionsTransfertImage)
+            mesOptions.blnAjouterlesContactsGmailDansValnenia = .OptionsGmail_blnAjouterlesContactsGmailDansValnenia
+            mesOptions.blnSupprimerlesContactsValneniaDansGmail = .OptionsGmail_blnSupprimerlesContactsValneniaDansGmail
+            mesOptions.blnSynchroniserContactsArchives = .OptionsGmail_blnSynchroniserContactsArchives
+            mesOptions.blnSynchroniserInterlocuteurs = .OptionsGmail_blnSynchroniserInterlocuteurs
+            mesOptions.intCategorieValneniaASynchroniser = .OptionsGmail_intCategorieValneniaASynchroniser
+        End With
+
+        FrmSynchroContact.mOptionsSynchroContactGmail = mesOptions
+        FrmSynchroContact.ConnexionSql = My.Settings.Valnenia5ConnectionString
+        FrmSynchroContact.ShowDialog(Me)
+    End Sub
+
 End Class

@@ -16,11 +16,6 @@ Partial Public Class Synchronisation_Contact
 
 #Region "Proprietés"
 
-    ''' <summary>
-    ''' Supplies the archive option, the SQL connection and the current user name used during
-    ''' synchronisation.
-    ''' </summary>
-    Public Property InformationsOutlook As Synchronisation_Contact.InformationsSynchronisationOutlook
 
 
 #End Region

@@ -149,8 +149,8 @@ Namespace DST_UTILISATEURSTableAdapters
                 "OR ([OutlookSynchroniserContactsArchives] = @Original_OutlookSynchroniserContacts"& _ 
                 "Archives)) AND ((@IsNull_OutlookAjouterContactsDansOutlook = 1 AND [OutlookAjoute"& _ 
                 "rContactsDansOutlook] IS NULL) OR ([OutlookAjouterContactsDansOutlook] = @Origina"& _ 
-                "l_OutlookAjouterContactsDansOutlook)) AND ((@IsNull_OutlookAjouterContactsDansOpt"& _ 
-                "igest = 1 AND [OutlookAjouterContactsDansValnenia] IS NULL) OR ([OutlookAjouterCo"& _ 
+                "l_OutlookAjouterContactsDansOutlook)) AND ((@IsNull_OutlookAjouterContactsDansVal"& _ 
+                "nenia = 1 AND [OutlookAjouterContactsDansValnenia] IS NULL) OR ([OutlookAjouterCo"& _ 
                 "ntactsDansValnenia] = @Original_OutlookAjouterContactsDansValnenia)) AND ((@IsNul"& _ 
                 "l_OutlookSupprimerContactsDansOutlook = 1 AND [OutlookSupprimerContactsDansOutloo"& _ 
                 "k] IS NULL) OR ([OutlookSupprimerContactsDansOutlook] = @Original_OutlookSuppr"& _ 
@@ -481,8 +481,8 @@ Namespace DST_UTILISATEURSTableAdapters
                 "@Original_OutlookSynchroniserContactsArchives)) AND ((@IsNull_OutlookAjouterConta"& _ 
                 "ctsDansOutlook = 1 AND [OutlookAjouterContactsDansOutlook] IS NULL) OR ([OutlookA"& _ 
                 "jouterContactsDansOutlook] = @Original_OutlookAjouterContactsDansOutlook)) AND ((@"& _ 
-                "IsNull_OutlookAjouterContactsDansValnenia = 1 AND [OutlookAjouterContactsDansOpti"& _ 
-                "gest] IS NULL) OR ([OutlookAjouterContactsDansValnenia] = @Original_OutlookAjoute"& _ 
+                "IsNull_OutlookAjouterContactsDansValnenia = 1 AND [OutlookAjouterContactsDansValn"& _ 
+                "enia] IS NULL) OR ([OutlookAjouterContactsDansValnenia] = @Original_OutlookAjoute"& _ 
                 "rContactsDansValnenia)) AND ((@IsNull_OutlookSupprimerContactsDansOutlook = 1 AND"& _ 
                 " [OutlookSupprimerContactsDansOutlook] IS NULL) OR ([OutlookSupprimerContactsDans"& _ 
                 "Outlook] = @Original_OutlookSupprimerContactsDansOutlook)));"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"SELECT Login, Passwo"& _ 
