@@ -337,7 +337,7 @@ Public Class Synchronisation_Calendrier
             End Select
             valchainereturn = valchainereturn & SEPARATION
 
-            valchainereturn = valchainereturn & COUNT & EGAL & CStr(CInt(rr.Range)) & SEPARATION
+            If rr.Range = RecurrenceRange.OccurrenceCount Then valchainereturn = valchainereturn & COUNT & EGAL & CStr(rr.OccurrenceCount) & SEPARATION
 
             valchainereturn = valchainereturn & INTERVAL & EGAL & CStr(rr.Periodicity) & SEPARATION
 
@@ -378,9 +378,9 @@ Public Class Synchronisation_Calendrier
             ' message and _Event gets no recurrence.
             strr = strr.Remove(strr.Length - 1)
 
-            valchainereturn = valchainereturn & BYDAY & EGAL & strr & SEPARATION
+            valchainereturn = valchainereturn & BYDAY & EGAL & strr
 
-            valchainereturn = valchainereturn & UNTIL & EGAL & CStr(rr.End.Month) & CStr(rr.End.Date.Day) & CStr(rr.End.Date.Year)
+            If rr.Range = RecurrenceRange.EndByDate Then valchainereturn = valchainereturn & SEPARATION & UNTIL & EGAL & Format(rr.End, "yyyyMMdd")
             If _Event.Recurrence Is Nothing Then
                 _Event.Recurrence = New String() {valchainereturn}
             Else
@@ -833,9 +833,10 @@ res3:
                 End Select
             End With
 
-            ' The appointment is added before GetRow so that a backing row exists to read the Id
-            ' from. The mapping is stored under that Id.
+            ' The appointment is added and the host saves it before GetRow, so that the backing
+            ' row carries its database Id. The mapping is stored under that Id.
             m_SchedulerStorage.Appointments.Add(apt)
+            RaiseEvent EnregistrerDataSource()
             'Enregistrer l'ID gmail
             Dim StrId As Integer = CType(apt.GetRow(m_SchedulerStorage).Item("Id"), Integer)
 
@@ -944,8 +945,8 @@ res3:
             With apt
 
                 .Subject = entry.Summary.ToString
-                .Start = CType(entry.Start.Date, Date)
-                .End = CType(entry.End.Date, Date)
+                .Start = If(entry.Start.DateTime, CDate(entry.Start.Date))
+                .End = If(entry.End.DateTime, CDate(entry.End.Date))
                 ' The description is copied only when the custom-description option is off. With
                 ' it on, the Google description holds the header text built by CreateEventEntry.
                 If Not mOptionsSynchroCalendrierGmail.BlnUtiliserDescriptionPourInfoValnenia Then
@@ -964,7 +965,7 @@ res3:
 				apt.CustomFields.Item("DateModif") = entry.Updated
 
 				'UPDATE REMINDERS'
-				If Not entry.Reminders.Overrides Is Nothing Then
+				If entry.Reminders IsNot Nothing AndAlso Not entry.Reminders.Overrides Is Nothing Then
 					.Reminders.Clear()
 					Dim RdvValneniaRappel As Reminder
 					RdvValneniaRappel = apt.CreateNewReminder()
@@ -1146,6 +1147,14 @@ res3:
 		Try
 
 			googleEntry.Summary = Apt.Subject
+			' Start and End follow the appointment as in CreateEventEntry.
+			If Apt.AllDay Then
+				googleEntry.Start = New EventDateTime With {.Date = Format(Apt.Start.Date, "yyyy-MM-dd"), .TimeZone = "Europe/Paris"}
+				googleEntry.End = New EventDateTime With {.Date = Format(Apt.End.Date, "yyyy-MM-dd"), .TimeZone = "Europe/Paris"}
+			Else
+				googleEntry.Start = New EventDateTime With {.DateTime = Apt.Start, .TimeZone = "Europe/Paris"}
+				googleEntry.End = New EventDateTime With {.DateTime = Apt.End, .TimeZone = "Europe/Paris"}
+			End If
 
 			If mOptionsSynchroCalendrierGmail.BlnUtiliserDescriptionPourInfoValnenia Then
 
@@ -1191,8 +1200,8 @@ res3:
 
 				lstrappel.Add(New EventReminder With {
 				.ETag = "",
-				.Minutes = 10,
-				.Method = mOptionsSynchroCalendrierGmail.TypeAlerteGmail.ToString()})
+				.Minutes = minutetoadd,
+				.Method = If(mOptionsSynchroCalendrierGmail.TypeAlerteGmail = Google.GData.Extensions.Reminder.ReminderMethod.email, "email", "popup")})
 
 				googleEntry.Reminders = New Google.Apis.Calendar.v3.Data.Event.RemindersData With {
 				.Overrides = lstrappel,
@@ -1227,7 +1236,7 @@ res3:
 					googleEntry.Status = "confirmed"
 					googleEntry.Transparency = "opaque"
 			End Select
-
+			service.Events.Update(googleEntry, strIdCalendrierValnenia, googleEntry.Id).Execute()
 
 		Catch ex As Exception
 			XtraMessageBox.Show(ex.Message, "UpdateEventEntry", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1303,16 +1312,15 @@ res3:
             Else
                 _Event.Description = rdvValnenia.Description
             End If
-            ' Both branches write date-only values, so the time of day is dropped and the event
-            ' shows as all-day on Google.
-            If rdvValnenia.IsRecurring = False Then
+            ' A timed appointment keeps its time of day; an all-day one is sent as dates only.
+            If rdvValnenia.AllDay = False Then
                 _Event.Start = New Google.Apis.Calendar.v3.Data.EventDateTime()
                 _Event.Start.TimeZone = "Europe/Paris"
-                _Event.Start.Date = Format(rdvValnenia.Start.Date, "yyyy-MM-dd")
+                _Event.Start.DateTime = rdvValnenia.Start
 
                 _Event.End = New Google.Apis.Calendar.v3.Data.EventDateTime()
                 _Event.End.TimeZone = "Europe/Paris"
-                _Event.End.Date = Format(rdvValnenia.End.Date, "yyyy-MM-dd")
+                _Event.End.DateTime = rdvValnenia.End
             Else
                 _Event.Start = New Google.Apis.Calendar.v3.Data.EventDateTime()
                 _Event.Start.TimeZone = "Europe/Paris"
@@ -1336,8 +1344,8 @@ res3:
 
                 lstrappel.Add(New EventReminder With {
                     .ETag = "",
-                    .Minutes = 10,
-                    .Method = mOptionsSynchroCalendrierGmail.TypeAlerteGmail.ToString()})
+                    .Minutes = minutetoadd,
+                    .Method = If(mOptionsSynchroCalendrierGmail.TypeAlerteGmail = Google.GData.Extensions.Reminder.ReminderMethod.email, "email", "popup")})
 
                 _Event.Reminders = New Google.Apis.Calendar.v3.Data.Event.RemindersData With {
                     .Overrides = lstrappel,
@@ -1421,9 +1429,9 @@ res3:
                 End If
             End If
 
-            If googleEntry.Start.Date IsNot Nothing Then
+            If googleEntry.Start.Date IsNot Nothing OrElse googleEntry.Start.DateTime.HasValue Then
                 'Comparer dates
-                Dim entryStart As Date = CDate(googleEntry.Start.Date)
+                Dim entryStart As Date = If(googleEntry.Start.DateTime, CDate(googleEntry.Start.Date))
 
                 'on teste si c'est la meme heure de debut et la meme heure de fin
                 If Date.Compare(entryStart, Apt.Start) <> 0 Then
@@ -1432,9 +1440,9 @@ res3:
 
 
             End If
-            If googleEntry.End.Date IsNot Nothing Then
+            If googleEntry.End.Date IsNot Nothing OrElse googleEntry.End.DateTime.HasValue Then
                 'Comparer dates
-                Dim entryEnd As Date = CDate(googleEntry.End.Date)
+                Dim entryEnd As Date = If(googleEntry.End.DateTime, CDate(googleEntry.End.Date))
 
                 'on teste si c'est la meme heure de debut et la meme heure de fin
 
@@ -1875,8 +1883,8 @@ Continueboucle:
     Public Event RecupCustomDescription As RecupCustomDescriptionEventHandler
 
     ''' <summary>
-    ''' Sync settings supplied by the host. TypeAlerteGmail's enum name is sent as the reminder
-    ''' method.
+    ''' Sync settings supplied by the host. TypeAlerteGmail email sends e-mail reminders; any other
+    ''' value sends pop-up reminders.
     ''' </summary>
     Public Structure OptionsSynchroCalendrierGmail
         Public Delai_Minutes_Entre_Synchro As Integer

@@ -375,9 +375,8 @@ Partial Public Class Synchronisation_Contact
 
                     Me.RafraichirAvancement(tEtatAvancement.Avancement, 1)
 
-                    ' Rows whose id was returned by the first pass are not exported again. A
-                    ' contact whose sync failed returns -1, so its row stays eligible for export
-                    ' here.
+                    ' Rows whose id was returned by the first pass, i.e. rows linked to an Outlook
+                    ' contact, are not exported again.
                     If lstIDContactsMisAJour.Contains(DstPropositionRow.IdContact) = False Then
                         Me.ExporterContactVersOutlook(DstPropositionRow, ns)
                     End If
@@ -447,11 +446,11 @@ Partial Public Class Synchronisation_Contact
                     ' returns.
                     Dim Lst As List(Of DataRow) = MesContacts.CONTACT.Select("IdContact=" & CStr(Me.LireIdValnenia(CStr(_Contact.UserProperties("IdContactValnenia").Value)))).ToList
                     If Lst.Count > 0 Then
-                        ' The row's id is reported only when the overload returns True. Otherwise
-                        ' -1 is returned.
-                        If Me.SynchroniserContactOutlook(_Contact, CType(Lst.First, Dst_Contacts.CONTACTRow), Me.MesContacts.CONTACT_CATEGORIES) Then
-                            _IdContactTraite = CType(Lst.First, Dst_Contacts.CONTACTRow).IdContact
-                        End If
+                        ' The row's id is reported whether or not the overload synchronised it
+                        ' (archived, not allowed), so the row linked to this contact is not exported
+                        ' again.
+                        Me.SynchroniserContactOutlook(_Contact, CType(Lst.First, Dst_Contacts.CONTACTRow), Me.MesContacts.CONTACT_CATEGORIES)
+                        _IdContactTraite = CType(Lst.First, Dst_Contacts.CONTACTRow).IdContact
                     Else
                         ' The Outlook contact is deleted only when the check above passes, no
                         ' CONTACT row has that id, and deletion is enabled.

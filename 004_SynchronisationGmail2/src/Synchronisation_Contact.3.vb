@@ -724,8 +724,8 @@ Partial Public Class Synchronisation_Contact
                     Else
                         ' This reverses the format used when pushing to Outlook: each trimmed
                         ' label becomes "#Id#;". For example, "Clients; VIP" becomes "#4#;#9#;"
-                        ' when those labels have Ids 4 and 9. Every entry goes through the lookup,
-                        ' including an empty one from a trailing ";".
+                        ' when those labels have Ids 4 and 9. The empty entry from a trailing ";"
+                        ' is skipped.
                         Dim ListeCategoriesAConvertir() As String = m_ContactOutlook.Categories.Split(";")
                         Dim strNouvelleListeCategories As String = ""
 
@@ -741,6 +741,7 @@ Partial Public Class Synchronisation_Contact
 
                         For i = 0 To ListeCategoriesAConvertir.GetUpperBound(0)
                             Dim NomCat As String = ListeCategoriesAConvertir(i).Trim
+                            If NomCat = "" Then Continue For
 
                             ' The label goes through DoubleQuote because it is placed inside a
                             ' quoted DataTable filter expression.

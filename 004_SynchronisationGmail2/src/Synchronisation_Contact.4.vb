@@ -475,6 +475,7 @@ Partial Public Class Synchronisation_Contact
 
                     For i As Integer = 0 To arrCategories.GetUpperBound(0) Step 1
                         Dim Valeur As String = arrCategories(i).Trim
+                        If Valeur = "" Then Continue For
                         ' The label is passed through DoubleQuote before it is placed inside the
                         ' quoted filter expression.
                         Dim Tb_Lignes As DataRow() = MaTable.Select("Libelle = '" & DoubleQuote(Valeur) & "'")
@@ -545,15 +546,17 @@ Partial Public Class Synchronisation_Contact
 
             End With
 
-            ' The row is added to the in-memory CONTACT table. IdContact is read only after this
-            ' point, both for the link property and for the return value.
+            ' The row is added to the CONTACT table and saved at once, so that IdContact, read
+            ' after this point for the link property and the return value, is the database's.
             MesContacts.CONTACT.Rows.Add(monRow)
+            ContactTableAdapter1.Update(monRow)
 
             'Si le contact outlook ne contient pas de propriété stockant l'id du contact valnenia
             If _Contact.UserProperties("IdContactValnenia") Is Nothing Then
                 _Contact.UserProperties.Add("IdContactValnenia", Redemption.rdoUserPropertyType.olText)
             End If
             _Contact.UserProperties("IdContactValnenia").Value = EcrireIdValnenia(_Contact.UserProperties("IdContactValnenia").Value, monRow.IdContact)
+            _Contact.Save()
             StrDernierLogContacts.Append("Création du contact [" & _Contact.FileAs & "] dans Valnenia." & vbCrLf)
 
             AjouterContactDansValnenia = monRow.IdContact

@@ -646,6 +646,8 @@ Partial Public Class Synchronisation_Contact
 
             ' Create the service.
             service = New PeopleService(New BaseClientService.Initializer() With {.HttpClientInitializer = credential, .ApplicationName = ApplicationName})
+            rs = New RequestSettings(ApplicationName, StrLogin, StrPassWord)
+            cr = New ContactsRequest(rs)
 
             Return True
 

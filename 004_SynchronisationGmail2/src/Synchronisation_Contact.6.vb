@@ -20,6 +20,7 @@ Partial Public Class Synchronisation_Contact
         Try
 
             Dim peopleRequest As PeopleResource.ConnectionsResource.ListRequest = service.People.Connections.List("people/me")
+            peopleRequest.PersonFields = "names"
             Dim peopleProfile As Google.Apis.People.v1.Data.ListConnectionsResponse = peopleRequest.Execute()
 
             Dim contact1 As New Google.GData.Contacts.ContactEntry()
@@ -341,9 +342,7 @@ Partial Public Class Synchronisation_Contact
             End If
 
             Dim myCommand As SqlCommand = New SqlCommand("Update SYNCHRO_GMAIL Set LastmailUpdate= @LastmailUpdate WHERE IdSynchro = @IdSynchro", Me.ContactTableAdapter1.Connection)
-            ' The database stores the current time, while the field below keeps the assigned
-            ' value, so the two can differ.
-            myCommand.Parameters.AddWithValue("@LastmailUpdate", Now)
+            myCommand.Parameters.AddWithValue("@LastmailUpdate", value)
             myCommand.Parameters.AddWithValue("@IdSynchro", IdCompteEncours)
             myCommand.ExecuteNonQuery()
             m_DateDerniere_Synchro = value
@@ -396,6 +395,8 @@ Partial Public Class Synchronisation_Contact
             MajContactValnenia(oContact, ContactRw, True)
 
             Dst_Contacts1.CONTACT.Rows.Add(ContactRw)
+            ' Enregistré tout de suite : la base donne l'IdContact que l'on inscrit dans Gmail
+            Me.ContactTableAdapter1.Update(ContactRw)
             m_NbContactsValneniamodif += 1
 
             Dim LnkRws() As Dst_Contacts.CONTACT_INTERLOCUTEURRow
@@ -404,8 +405,7 @@ Partial Public Class Synchronisation_Contact
             LnkRws = Dst_Contacts1.CONTACT_INTERLOCUTEUR.Select("IdContact =-1")
 
             For i As Integer = 0 To LnkRws.GetLength(0) - 1
-                ' This runs after Rows.Add, so the links take the IdContact that the row holds
-                ' once it is in the table.
+                ' Les liens prennent l'IdContact donné par la base.
                 LnkRws(i).IdContact = ContactRw.IdContact
             Next
 

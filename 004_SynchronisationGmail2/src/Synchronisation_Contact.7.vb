@@ -59,8 +59,7 @@ Partial Public Class Synchronisation_Contact
                         If email.Primary Then
                             .Mail_1 = email.Address
                         Else 'SECONDAIRES
-                            If .IsMail_2Null Then .Mail_2 = email.Address
-                            If .IsMail_3Null Then .Mail_3 = email.Address
+                            If .IsMail_2Null Then .Mail_2 = email.Address Else If .IsMail_3Null Then .Mail_3 = email.Address
                         End If
                     Else
                         If email.Label.Trim <> "" Then 'interlocuteurs

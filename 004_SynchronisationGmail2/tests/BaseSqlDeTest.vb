@@ -1,0 +1,102 @@
+Imports System.Configuration
+Imports System.Data.SqlClient
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Text.RegularExpressions
+Imports Synchronisation_Gmail2
+
+' Les paramètres du programme (My.Settings) sont ceux de tout le processus : les tests passent l'un après l'autre.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Base des tests qui ont besoin de la base Valnenia5 : chaque test a sa base neuve (créée depuis
+''' src/Valnenia5.sql), servie par le remplaçant stubs/SqlServer sur un port libre, et
+''' My.Settings.Valnenia5ConnectionString pointe dessus jusqu'à Dispose.
+''' </summary>
+Public MustInherit Class BaseSqlDeTest
+    Implements IDisposable
+
+#Region "Déclarations"
+    Private Shared ReadOnly m_str_Modele As New Lazy(Of String)(AddressOf CreerModele)
+    Private ReadOnly m_str_Fichier As String = Path.Combine(Path.GetTempPath(), "Valnenia5_" & Guid.NewGuid.ToString("N") & ".db")
+    Private ReadOnly m_Serveur As Process
+    Private ReadOnly m_str_ConnexionAvant As String
+
+    ''' <summary>La chaîne de connexion à la base de ce test (celle que My.Settings.Valnenia5ConnectionString rend).</summary>
+    Protected ReadOnly Property ChaineConnexion As String
+#End Region
+
+#Region "Démarrage et arrêt"
+
+    Protected Sub New()
+        If Environment.GetEnvironmentVariable("TEMP") Is Nothing Then Environment.SetEnvironmentVariable("TEMP", Path.GetTempPath())
+        File.Copy(m_str_Modele.Value, m_str_Fichier)
+        m_Serveur = Lancer(False, "0", m_str_Fichier)
+        Dim strLigne As String = m_Serveur.StandardOutput.ReadLine()
+        Dim m = Regex.Match(If(strLigne, ""), "127\.0\.0\.1:(\d+)")
+        If Not m.Success Then Throw New InvalidOperationException("SqlServer n'a pas démarré : " & strLigne)
+        ChaineConnexion = "Data Source=127.0.0.1," & m.Groups(1).Value & ";Initial Catalog=Valnenia5;User ID=sa;Password=x"
+        m_str_ConnexionAvant = CStr(Parametres()("Valnenia5ConnectionString"))
+        Parametres()("Valnenia5ConnectionString") = ChaineConnexion
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        Parametres()("Valnenia5ConnectionString") = m_str_ConnexionAvant
+        SqlConnection.ClearAllPools()
+        Try
+            m_Serveur.Kill()
+            m_Serveur.WaitForExit(5000)
+        Catch
+        End Try
+        m_Serveur.Dispose()
+        Try
+            File.Delete(m_str_Fichier)
+        Catch
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Outils"
+
+    ''' <summary>Les paramètres du programme (My.Settings de SynchronisationGmail2).</summary>
+    Protected Shared Function Parametres() As ApplicationSettingsBase
+        Dim typeSettings As Type = GetType(FrmPrincipal).Assembly.GetType("Synchronisation_Gmail2.My.MySettings")
+        Return CType(typeSettings.GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
+    End Function
+
+    ''' <summary>Une base vide, créée une fois par le mode --script du remplaçant ; chaque test en prend une copie.</summary>
+    Private Shared Function CreerModele() As String
+        Dim strFichier = Path.Combine(Path.GetTempPath(), "Valnenia5_modele_" & Guid.NewGuid.ToString("N") & ".db")
+        Dim strScript = Path.Combine(Racine(), "004_SynchronisationGmail2", "src", "Valnenia5.sql")
+        Using p = Lancer(True, "--script", strScript, strFichier)
+            Dim strSortie = p.StandardOutput.ReadToEnd() & p.StandardError.ReadToEnd()
+            p.WaitForExit()
+            If p.ExitCode <> 0 Then Throw New InvalidOperationException("Valnenia5.sql : " & strSortie)
+        End Using
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() File.Delete(strFichier)
+        Return strFichier
+    End Function
+
+    ''' <summary>Lance stubs/SqlServer (construit dans la même configuration que ce projet de tests).</summary>
+    Private Shared Function Lancer(ByVal blnErreurs As Boolean, ParamArray ByVal args() As String) As Process
+        Dim strConfiguration = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c)).Parent.Name
+        Dim strExe = Path.Combine(Racine(), "stubs", "SqlServer", "bin", strConfiguration, "net48", "SqlServer.exe")
+        Dim info As New ProcessStartInfo("mono", """" & strExe & """ " & String.Join(" ", args.Select(Function(a) """" & a & """"))) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = blnErreurs}
+        info.EnvironmentVariables("MONO_IOMAP") = "all"
+        Return Process.Start(info)
+    End Function
+
+    ''' <summary>Le dossier du dépôt : le premier parent du dossier des tests qui contient stubs/SqlServer.</summary>
+    Private Shared Function Racine() As String
+        Dim dossier As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        While Not Directory.Exists(Path.Combine(dossier.FullName, "stubs", "SqlServer"))
+            dossier = dossier.Parent
+        End While
+        Return dossier.FullName
+    End Function
+
+#End Region
+
+End Class
