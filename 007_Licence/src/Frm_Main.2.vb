@@ -183,6 +183,10 @@ Partial Public Class Frm_Main
                     Btn_DemarrerApplication.LargeImageIndex = 2
                     Btn_DemarrerApplication.Tag = My.Application.Info.DirectoryPath & "\Quantiplan.exe"
                     m_strApplicationEnCours = "Quantiplan"
+                Case tApplication.PrivilixPlanning
+                    Btn_DemarrerApplication.Caption = "Démarrer Planning"
+                    Btn_DemarrerApplication.Tag = My.Application.Info.DirectoryPath & "\PrivilixPlanning.exe"
+                    m_strApplicationEnCours = "Planning"
             End Select
         End Set
     End Property
@@ -360,6 +364,8 @@ Partial Public Class Frm_Main
         Try
             myDelegate_ShowWaitForm = AddressOf Traitement_ShowWaitForm
             Text_DateDuJour.Caption = Now.ToLongDateString & " " & Now.ToShortTimeString
+            MonTimerDate.Interval = 1000
+            MonTimerDate.Start()
             Text_Version.Caption = Application.ProductVersion
             ' The suffix reports the bitness of the running process, not of Windows itself.
             If Environment.Is64BitProcess Then

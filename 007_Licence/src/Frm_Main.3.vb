@@ -351,7 +351,7 @@ Partial Public Class Frm_Main
 
             'Paramétrage du module d'extension
             '--------------------------
-            m_o_Jeton = New PRIVILIXProt.Lecture.sParametresPRIVILIXProt
+            m_o_Jeton = New PRIVILIXProt.Lecture.sParametresECIProt
 
             'Petit bidoulage pour prendre en charge quantiplan
             If m_strApplicationEnCours = "Quantiplan" Then
@@ -412,6 +412,7 @@ Partial Public Class Frm_Main
                     txt_DateLimite.ToolTip = "Le jeton est inactif"
 
                 Case PRIVILIXControl.Protection.TypeEtatJeton.Vide
+                    lbl_DateLimite.BackColor = Color.Transparent
                     txt_EtatJeton.Text = "Vide"
                     txt_DateLimite.Text = "-"
                     txt_DateLimite.ToolTip = "Le jeton est vide ou introuvable"

@@ -98,7 +98,7 @@ Partial Public Class Frm_Main
                 ' numeric value of the last one, e.g. "1234567" becomes "123457". A serial that is
                 ' empty or not a number makes CDbl throw, and the outer Catch reports it.
                 If CDbl(oParam.NumSerie) > 6 Then
-                    oParam.NumSerie = Left(oParam.NumSerie, 5) & Val(Right(oParam.NumSerie, 1))
+                    oParam.NumSerie = Strings.Left(oParam.NumSerie, 5) & Val(Strings.Right(oParam.NumSerie, 1))
                 End If
                 oParam.CodeModification = be_CodeModification.Text
                 oParam.NumMAJ = 0
@@ -168,7 +168,7 @@ Partial Public Class Frm_Main
                 ' Same serial reduction as the two-dongle branch: "1234567" becomes "123457". A
                 ' serial that is not a number ends in the Catch below.
                 If CDbl(oParam.NumSerie) > 6 Then
-                    oParam.NumSerie = Left(oParam.NumSerie, 5) & Val(Right(oParam.NumSerie, 1))
+                    oParam.NumSerie = Strings.Left(oParam.NumSerie, 5) & Val(Strings.Right(oParam.NumSerie, 1))
                 End If
                 oParam.CodeModification = be_CodeModification.Text
                 oParam.NumMAJ = 0
@@ -281,8 +281,8 @@ Partial Public Class Frm_Main
         Dim cECIPROT As New PRIVILIXControl.Protection,
             cReturn As New PRIVILIXControl.Protection.sParametres
         Dim strValeurCleRetour As String
-        Dim cParam As New Lecture.sParametresPRIVILIXProt,
-            cRetour As New Lecture.sParametresPRIVILIXProt
+        Dim cParam As New Lecture.sParametresECIProt,
+            cRetour As New Lecture.sParametresECIProt
         cParam.CodeProduit = m_strApplicationEnCours
         cParam.PathDossierAppli = My.Application.Info.DirectoryPath
         ' The current software token gives the modification code and update number used to build
@@ -333,8 +333,9 @@ Partial Public Class Frm_Main
 
             cRetour2 = cECIPROT2.Executer(Protection.TypeAction.ePRIVILIX_MAJ, cParam2)
 
-            If cReturn.ErreurNum <> 0 Then
-                Dim msg As String = "Erreur n°" + cReturn.ErreurNum.ToString + " lors de la tentative de blocage de la licence actuelle" + vbCrLf + vbCrLf + cReturn.ErreurDescription
+            If cRetour2.ErreurNum <> 0 Then
+                Dim msg As String = "Erreur n°" + cRetour2.ErreurNum.ToString + " lors de la tentative de blocage de la licence actuelle" + vbCrLf + vbCrLf + cRetour2.ErreurDescription
+                XtraMessageBox.Show(msg, MSG_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
             'lancement de la lecture de protection

@@ -91,11 +91,10 @@ Public Class Frm_Transfert
 
     Private Sub TesterPeutContinuer()
 
-        ' With no selection the index is -1, so neither branch runs and AllowNext keeps its
-        ' previous value.
+        ' With no selection the index is -1 : as for "Non", the next page stays closed.
         Select Case rg_Verification.SelectedIndex
 
-            Case 0
+            Case -1, 0
                 ' applications non installées : on ne peut pas passer à la page suivante
                 Page_Verification.AllowNext = False
 

@@ -135,6 +135,14 @@ namespace DevExpress.Utils
         public List<Image> Images { get; } = new List<Image>();
         public ImageCollectionStreamer() { }
         public ImageCollectionStreamer(ImageCollection owner) { }
+
+        /// <summary>Bande d'images lue d'un flux (fichier image du .resx) : chaque carré de la hauteur est une image.</summary>
+        public ImageCollectionStreamer(System.IO.Stream flux)
+        {
+            using (Bitmap bande = new Bitmap(flux))
+                for (int x = 0; x + bande.Height <= bande.Width; x += bande.Height)
+                    Images.Add(bande.Clone(new Rectangle(x, 0, bande.Height, bande.Height), bande.PixelFormat));
+        }
     }
 }
 

@@ -91,8 +91,10 @@ namespace DevExpress.XtraEditors
         public ContentAlignment ContentImageAlignment { get; set; }
     }
 
-    public class GroupControl : GroupBox
+    public class GroupControl : GroupBox, ISupportInitialize
     {
+        public void BeginInit() { }
+        public void EndInit() { }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
@@ -100,6 +102,14 @@ namespace DevExpress.XtraEditors
         public bool ShowCaption { get; set; } = true;
         public GroupElementLocation CaptionImageLocation { get; set; }
         public Image CaptionImage { get; set; }
+        public GroupCaptionImageOptions CaptionImageOptions { get; } = new GroupCaptionImageOptions();
+    }
+
+    public class GroupCaptionImageOptions
+    {
+        public Image Image { get; set; }
+        public GroupElementLocation Location { get; set; }
+        public Padding Padding { get; set; }
     }
     #endregion
 
@@ -117,6 +127,18 @@ namespace DevExpress.XtraEditors
         public bool ShowFocus { get; set; } = true;
         public string ToolTip { get; set; }
         public DefaultBoolean AllowHtmlDraw { get; set; }
+        public SuperToolTip SuperTip { get; set; }
+        public SimpleButtonImageOptions ImageOptions { get; }
+
+        public SimpleButton() { ImageOptions = new SimpleButtonImageOptions(this); }
+
+        /// <summary>Image du bouton : celle du Button.</summary>
+        public class SimpleButtonImageOptions
+        {
+            private readonly Button m_Bouton;
+            internal SimpleButtonImageOptions(Button bouton) { m_Bouton = bouton; }
+            public Image Image { get { return m_Bouton.Image; } set { m_Bouton.Image = value; } }
+        }
 
         /// <summary>Liste d'images : une ImageCollection ou une ImageList.</summary>
         public new object ImageList
@@ -154,6 +176,7 @@ namespace DevExpress.XtraEditors
         public bool AllowHtmlString { get; set; }
         public bool ShowLineShadow { get; set; }
         public new BorderStyles BorderStyle { get; set; } = BorderStyles.Default;
+        public string ToolTip { get; set; }
     }
     #endregion
 
@@ -169,6 +192,7 @@ namespace DevExpress.XtraEditors
         public AppearanceObject Appearance { get { return m_Properties.Appearance; } }
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public string ToolTip { get; set; }
+        public object MenuManager { get; set; }
         public DevExpress.XtraEditors.DXErrorProvider.ErrorType ErrorIconAlignment { get; set; }
 
         /// <summary>Valeur éditée : le texte du contrôle.</summary>
@@ -178,6 +202,10 @@ namespace DevExpress.XtraEditors
             set { Text = value == null || value is DBNull ? "" : Convert.ToString(value); }
         }
         public string ErrorText { get; set; }
+
+        /// <summary>Levé à chaque changement de la valeur éditée (le texte).</summary>
+        public event EventHandler EditValueChanged;
+        protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); EditValueChanged?.Invoke(this, e); }
     }
 
     public class ButtonEdit : TextEdit
@@ -190,7 +218,7 @@ namespace DevExpress.XtraEditors
             m_Bouton.Width = 20;
             m_Bouton.Text = "...";
             m_Bouton.Cursor = Cursors.Default;
-            m_Bouton.Click += (s, e) => { if (Properties.Buttons.Count > 0) PerformClick(Properties.Buttons[0]); };
+            m_Bouton.Click += (s, e) => PerformClick(Properties.Buttons.Count > 0 ? Properties.Buttons[0] : new EditorButton());
             Controls.Add(m_Bouton);
         }
         protected override RepositoryItemTextEdit CreerProperties() { return new RepositoryItemButtonEdit(); }
@@ -233,6 +261,9 @@ namespace DevExpress.XtraEditors.Controls
         public EditorButton(ButtonPredefines kind) { Kind = kind; Visible = true; Enabled = true; }
         public EditorButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, bool isLeft, HorzAlignment imageAlignment, Image image)
         { Kind = kind; Caption = caption; Width = width; Enabled = enabled; Visible = visible; IsLeft = isLeft; Image = image; }
+        public EditorButton(ButtonPredefines kind, string caption, int width, bool enabled, bool visible, bool isLeft, DevExpress.XtraEditors.ImageLocation imageLocation, Image image, KeyShortcut shortcut, AppearanceObject appearance, string toolTip, object tag, SuperToolTip superTip, bool enableImageTransparency)
+        { Kind = kind; Caption = caption; Width = width; Enabled = enabled; Visible = visible; IsLeft = isLeft; Image = image; ToolTip = toolTip; Tag = tag; SuperTip = superTip; }
+        public SuperToolTip SuperTip { get; set; }
         public ButtonPredefines Kind { get; set; }
         public string Caption { get; set; }
         public int Width { get; set; } = -1;
@@ -301,6 +332,7 @@ namespace DevExpress.XtraEditors.Repository
         public UserLookAndFeel LookAndFeel { get; } = new UserLookAndFeel();
         public object Tag { get; set; }
         public string NullText { get; set; } = "";
+        public bool AllowFocused { get; set; } = true;
         public virtual bool ReadOnly
         {
             get { return m_bln_ReadOnly; }

@@ -26,6 +26,7 @@ namespace DevExpress.XtraTab
         public new AppearanceObject Appearance { get { return m_Appearance; } }
         public PageAppearance AppearancePage { get { return m_AppearancePage; } }
         public BorderStyles BorderStyle { get; set; }
+        public DevExpress.LookAndFeel.UserLookAndFeel LookAndFeel { get; } = new DevExpress.LookAndFeel.UserLookAndFeel();
         private DefaultBoolean m_ShowTabHeader = DefaultBoolean.Default;
 
         /// <summary>False cache les en-têtes d'onglets (boutons plats de taille nulle) ; les pages restent.</summary>
