@@ -341,7 +341,14 @@ namespace SqlServer
                 if (sb.Length > 0 && (sb[sb.Length - 1] == 'N' || sb[sb.Length - 1] == 'n')
                     && (sb.Length == 1 || !(char.IsLetterOrDigit(sb[sb.Length - 2]) || sb[sb.Length - 2] == '_' || sb[sb.Length - 2] == '@')))
                     sb.Length--;
-                litteraux.Add(s.Substring(i, Math.Min(j, s.Length - 1) - i + 1));
+                string strLitteral = s.Substring(i, Math.Min(j, s.Length - 1) - i + 1);
+                // Une date écrite en clair ('2026-01-05', '2026-01-05T10:00:00'…) prend la forme des dates passées
+                // en paramètre, sans quoi les comparaisons (contrôle de concurrence des adaptateurs) ne la retrouvent pas.
+                DateTime dt;
+                if (Regex.IsMatch(strLitteral, @"^'\d{4}-\d\d-\d\d([ T]\d\d:\d\d(:\d\d(\.\d+)?)?)?'$")
+                    && DateTime.TryParse(strLitteral.Trim('\''), CultureInfo.InvariantCulture, DateTimeStyles.None, out dt))
+                    strLitteral = "'" + TexteDate(dt) + "'";
+                litteraux.Add(strLitteral);
                 sb.Append('\u0001').Append(litteraux.Count - 1).Append('\u0001');
                 i = j + 1;
             }
