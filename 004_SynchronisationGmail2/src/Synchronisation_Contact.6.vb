@@ -177,11 +177,13 @@ Partial Public Class Synchronisation_Contact
 
                             If blnExporter Then
                                 CreerContactGmail(cont)
+                                StrDernierLogContacts.Append("CREATION du contact Gmail :" & If(cont.IsAffiche_CommeNull, "(sans titre)", cont.Affiche_Comme) & vbNewLine)
                             End If
                         End If
                     End If
                 Else
                     CreerContactGmail(cont)
+                    StrDernierLogContacts.Append("CREATION du contact Gmail :" & If(cont.IsAffiche_CommeNull, "(sans titre)", cont.Affiche_Comme) & vbNewLine)
                 End If
 
             Next

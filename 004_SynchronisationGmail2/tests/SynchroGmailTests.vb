@@ -173,6 +173,7 @@ Public Class SynchroGmailTests
         Assert.Equal({"Marc", "Sophie"}, contacts("LEROY Luc").Emails.Select(Function(m) m.Label).OrderBy(Function(s) s))
         Dim datePremiere = CDate(Executer("SELECT LastmailUpdate FROM SYNCHRO_GMAIL WHERE Compte = 'contacts.s2@gmail.com'"))
         Assert.Contains("Création des contacts Valnenia dans Gmail", m_str_Journal)
+        Assert.Contains("CREATION du contact Gmail :DUPONT Jean", m_str_Journal)
         Assert.Contains("Compte Gmail : contacts.s2@gmail.com", m_str_Journal)
         ' Sans programme d'ouverture (xdg-open) sur cette machine, Process.Start échoue et un message le dit.
         Assert.Equal({"Ouvrir Journal", "Ouvrir Lien gmail"}, m_str_Messages.Select(Function(m) m.Substring(0, m.IndexOf(" : "))))
