@@ -54,6 +54,7 @@ Public Class HistoriqueVersions
             Next
             ' Distinct keeps first-appearance order, so the previous and next buttons step through
             ' versions in the order they appear in the file.
+            tabVersionDisctint.Clear()
             tabVersionDisctint.AddRange(lstVersionDistinct.Distinct)
 
             ' Start on the last distinct version in file order, not the highest. For example, rows

@@ -97,6 +97,23 @@ Public Class JaldaVanTests
     End Sub
 
     <Fact>
+    Public Sub J1_ElementLicence_DemarreLicenceExe()
+        ' Un licence.exe de remplacement (script) à côté du programme : il crée le fichier témoin.
+        Dim strTemoin = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Dim ficLicence = EcrireFichier("licence.exe", "#!/bin/sh" & vbLf & "touch '" & strTemoin & "'" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & ficLicence.FullName & """").WaitForExit()
+
+        Element(Montrer(New PanelAide()), "ButtonItemlicence").PerformClick()
+
+        For i = 1 To 50
+            If File.Exists(strTemoin) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.True(File.Exists(strTemoin))
+        File.Delete(strTemoin)
+    End Sub
+
+    <Fact>
     Public Sub J1_Demonstration_Guide_Aide_ActiventOuMontrent()
         Dim panel = Montrer(New PanelAide())
         Dim intMaj = 0
@@ -118,6 +135,7 @@ Public Class JaldaVanTests
 
     <Fact>
     Public Sub J1_LogicielCRC_ChargeHistoriqueCRC_EtRenommeLesLegendes()
+        EcrireFichier("historique.xml", CONST_HISTO)
         EcrireFichier("HistoriqueCRC.xml", CONST_HISTO.Replace("<Version>1.2</Version>", "<Version>CRC 3</Version>"))
         Dim panel = Montrer(New PanelAide())
 
@@ -125,6 +143,11 @@ Public Class JaldaVanTests
 
         Assert.Equal("CRC", panel.Logiciel)
         Assert.Equal("4 | Version CRC 3 (03/03/2026)", Montre(Trouver(Of HistoriqueVersions)(panel, "HistoriqueVersions1")))
+        ' Seules les versions de HistoriqueCRC.xml (pas celles de historique.xml lu d'abord) : Précédent grisé à la première.
+        Dim btnPrecedent = Trouver(Of SimpleButton)(panel, "ButtonPrecedent")
+        btnPrecedent.PerformClick()
+        btnPrecedent.PerformClick()
+        Assert.False(btnPrecedent.Enabled)
         Assert.Equal("A propos de CRC", Trouver(Of LabelControl)(panel, "lbl_Apropos").Text)
         Assert.StartsWith("Aide de CRC", Element(panel, "ButtonItemAide").Text)
         Assert.Contains("Gestion de ma clé de protection du logiciel CRC", Element(panel, "ButtonItemlicence").Text)
