@@ -373,7 +373,8 @@ Partial Public Class Frm_Main
             If m_strApplicationEnCours = "Quantiplan" Then
                 m_o_Jeton.Path = Path.Combine(m_o_Jeton.PathDossierAppli, "MultiDoc.ejp")
             Else
-                m_o_Jeton.Path = Path.Combine(m_o_Jeton.PathDossierAppli, m_strApplicationEnCours & ".ejp")
+                ' Le jeton trouvé garde son nom (MultiDoc.ejp, ValneNia.ejp) : la casse compte hors de Windows.
+                m_o_Jeton.Path = If(m_o_Jeton.Path, Path.Combine(m_o_Jeton.PathDossierAppli, m_strApplicationEnCours & ".ejp"))
             End If
 
             txt_MiseAJour.Text = m_o_Jeton.NumMAJ

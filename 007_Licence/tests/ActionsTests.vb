@@ -186,9 +186,7 @@ Public Class ActionsTests
     <Fact>
     Public Sub C10_MaintenanceCachee_MotsDePasse()
         Registry.CurrentUser.CreateSubKey("Software\Microsoft\CDC3").SetValue("M666", "1")
-        Poser("Quantiplan.exe")
-        Creer_Jeton_Master(ECIApp.Declarations.tApplication.Quantiplan, True)
-        Using frm = Ouvrir()
+        Using frm = OuvrirAvecJeton()
             For Each str_MotDePasse In {"faux", "<mot_de_passe_m666>", "<mot_de_passe_cdc3>"}
                 Pendant(Function(f) TypeOf f Is Frm_Password, Sub(f)
                                                                   Champ(Of TextEdit)(f, "txt_MdP").Text = str_MotDePasse
