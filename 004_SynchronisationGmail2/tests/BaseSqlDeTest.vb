@@ -59,6 +59,17 @@ Public MustInherit Class BaseSqlDeTest
 
 #Region "Outils"
 
+    ''' <summary>Exécute une requête sur la base du test, ses valeurs @p0, @p1... en paramètres ; rend la première valeur lue.</summary>
+    Protected Function Executer(ByVal strSql As String, ParamArray ByVal valeurs() As Object) As Object
+        Using cnx As New SqlConnection(ChaineConnexion), cmd As New SqlCommand(strSql, cnx)
+            For i As Integer = 0 To valeurs.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, If(valeurs(i), DBNull.Value))
+            Next
+            cnx.Open()
+            Return cmd.ExecuteScalar
+        End Using
+    End Function
+
     ''' <summary>Les paramètres du programme (My.Settings de SynchronisationGmail2).</summary>
     Protected Shared Function Parametres() As ApplicationSettingsBase
         Dim typeSettings As Type = GetType(FrmPrincipal).Assembly.GetType("Synchronisation_Gmail2.My.MySettings")

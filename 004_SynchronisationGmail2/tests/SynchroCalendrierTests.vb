@@ -69,16 +69,6 @@ Public Class SynchroCalendrierTests
 
 #Region "Outils"
 
-    Private Function Executer(ByVal strSql As String, ParamArray valeurs() As Object) As Object
-        Using cnx As New SqlConnection(ChaineConnexion), cmd As New SqlCommand(strSql, cnx)
-            For i As Integer = 0 To valeurs.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(valeurs(i), DBNull.Value))
-            Next
-            cnx.Open()
-            Return cmd.ExecuteScalar
-        End Using
-    End Function
-
     ''' <summary>Un rendez-vous d'une heure demain à intHeure.</summary>
     Private Sub Rdv(ByVal strSujet As String, ByVal intHeure As Integer, ByVal intLabel As Integer, ByVal intType As Integer,
                     ByVal strRessource As String, ByVal strRecurrence As String, ByVal strRappel As String)

@@ -62,17 +62,6 @@ Public Class SynchroGmailTests
 
 #Region "Outils"
 
-    ''' <summary>Exécute une requête, ses valeurs @p0, @p1... en paramètres ; rend la première valeur lue.</summary>
-    Private Function Executer(ByVal strSql As String, ParamArray ByVal valeurs() As Object) As Object
-        Using cnx As New SqlConnection(ChaineConnexion), cmd As New SqlCommand(strSql, cnx)
-            For i As Integer = 0 To valeurs.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valeurs(i))
-            Next
-            cnx.Open()
-            Return cmd.ExecuteScalar
-        End Using
-    End Function
-
     ''' <summary>Le compte (son dossier local et le jeton de connexion enregistré), comme le README l'indique.</summary>
     Private Shared Function Compte(ByVal strLogin As String) As ContactsRequest
         Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("GOOGLE_STUB_DIR"), strLogin))

@@ -41,16 +41,6 @@ Public Class SynchroOutlookTests
 
 #Region "Outils"
 
-    Private Function Executer(ByVal strSql As String, ParamArray ByVal valeurs() As Object) As Object
-        Using cnx As New SqlConnection(ChaineConnexion), cmd As New SqlCommand(strSql, cnx)
-            For i As Integer = 0 To valeurs.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valeurs(i))
-            Next
-            cnx.Open()
-            Return cmd.ExecuteScalar
-        End Using
-    End Function
-
     ''' <summary>Un utilisateur et ses options Outlook, comme l'hôte les enregistre.</summary>
     Private Sub AjouterUtilisateur(ByVal strLogin As String, ByVal blnDroits As Boolean, ByVal strDossiers As String, ByVal strDossierAjout As String)
         Executer("INSERT INTO UTILISATEURS (Login, TypeDroits, Activer_Synchro_Contact, OutlookDossiersSynchronisation, OutlookSynchroniserContactsArchives, OutlookAjouterContactsDansOutlook, OutlookAjouterContactsDansValnenia, OutlookSupprimerContactsDansOutlook, OutlookDossierAjoutContact) VALUES (@p0, 1, @p1, @p2, 0, 1, 1, 1, @p3)",
