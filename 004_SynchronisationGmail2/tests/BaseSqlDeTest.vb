@@ -21,6 +21,9 @@ Public MustInherit Class BaseSqlDeTest
     Private ReadOnly m_str_Fichier As String = Path.Combine(Path.GetTempPath(), "Valnenia5_" & Guid.NewGuid.ToString("N") & ".db")
     Private ReadOnly m_Serveur As Process
     Private ReadOnly m_str_ConnexionAvant As String
+    ''' <summary>Le jeton enregistré du courtier Google (README) ; celui d'avant le test est remis à la fin.</summary>
+    Private Shared ReadOnly m_str_Jeton As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".credentials/Valnenia.json/Google.Apis.Auth.OAuth2.Responses.TokenResponse-user")
+    Private ReadOnly m_str_JetonAvant As String = If(File.Exists(m_str_Jeton), File.ReadAllText(m_str_Jeton), Nothing)
 
     ''' <summary>La chaîne de connexion à la base de ce test (celle que My.Settings.Valnenia5ConnectionString rend).</summary>
     Protected ReadOnly Property ChaineConnexion As String
@@ -50,6 +53,10 @@ Public MustInherit Class BaseSqlDeTest
         End Try
         m_Serveur.Dispose()
         Try
+            If m_str_JetonAvant Is Nothing Then File.Delete(m_str_Jeton) Else File.WriteAllText(m_str_Jeton, m_str_JetonAvant)
+        Catch
+        End Try
+        Try
             File.Delete(m_str_Fichier)
         Catch
         End Try
@@ -69,6 +76,17 @@ Public MustInherit Class BaseSqlDeTest
             Return cmd.ExecuteScalar
         End Using
     End Function
+
+    ''' <summary>Le client_secret.json de la connexion Google dans le dossier de travail, comme le README l'indique.</summary>
+    Protected Shared Sub PoserClientSecret(ByVal strDossier As String)
+        File.WriteAllText(Path.Combine(strDossier, "client_secret.json"), "{""installed"":{""client_id"":""local.apps.googleusercontent.com"",""client_secret"":""local"",""auth_uri"":""https://accounts.google.com/o/oauth2/auth"",""token_uri"":""https://oauth2.googleapis.com/token"",""redirect_uris"":[""http://localhost""]}}")
+    End Sub
+
+    ''' <summary>Le jeton enregistré du courtier Google pour ce login, comme le README l'indique.</summary>
+    Protected Shared Sub PoserJeton(ByVal strLogin As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(m_str_Jeton))
+        File.WriteAllText(m_str_Jeton, "{""access_token"":""" & strLogin & """,""token_type"":""Bearer"",""expires_in"":3153600000,""refresh_token"":""local"",""scope"":""https://www.googleapis.com/auth/contacts https://www.googleapis.com/auth/calendar"",""Issued"":""2026-01-01T00:00:00.000+00:00"",""IssuedUtc"":""2026-01-01T00:00:00.000Z""}")
+    End Sub
 
     ''' <summary>Les paramètres du programme (My.Settings de SynchronisationGmail2).</summary>
     Protected Shared Function Parametres() As ApplicationSettingsBase

@@ -21,9 +21,6 @@ Public Class SynchroGmailTests
     Private ReadOnly m_str_Travail As String
     Private ReadOnly m_str_Messages As New List(Of String)
     Private m_str_Journal As String
-    ''' <summary>Le jeton enregistré du courtier Google (README) ; celui d'avant les tests est remis à la fin.</summary>
-    Private Shared ReadOnly m_str_Jeton As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".credentials/Valnenia.json/Google.Apis.Auth.OAuth2.Responses.TokenResponse-user")
-    Private m_str_JetonAvant As String
 #End Region
 
 #Region "Préparation"
@@ -32,9 +29,8 @@ Public Class SynchroGmailTests
     Public Sub New()
         m_str_Travail = Path.Combine(m_str_Dossier, "travail")
         Directory.CreateDirectory(m_str_Travail)
-        File.WriteAllText(Path.Combine(m_str_Travail, "client_secret.json"), "{""installed"":{""client_id"":""local.apps.googleusercontent.com"",""client_secret"":""local"",""auth_uri"":""https://accounts.google.com/o/oauth2/auth"",""token_uri"":""https://oauth2.googleapis.com/token"",""redirect_uris"":[""http://localhost""]}}")
+        PoserClientSecret(m_str_Travail)
         Environment.SetEnvironmentVariable("GOOGLE_STUB_DIR", Path.Combine(m_str_Dossier, "google"))
-        If File.Exists(m_str_Jeton) Then m_str_JetonAvant = File.ReadAllText(m_str_Jeton)
 
         Dim image As Byte(), dateAncienne As New Date(2026, 1, 1)
         Using bmp As New Bitmap(2, 2), ms As New MemoryStream
@@ -52,7 +48,6 @@ Public Class SynchroGmailTests
     Public Overrides Sub Dispose()
         Try
             Directory.Delete(m_str_Dossier, True)
-            If m_str_JetonAvant Is Nothing Then File.Delete(m_str_Jeton) Else File.WriteAllText(m_str_Jeton, m_str_JetonAvant)
         Catch
         End Try
         MyBase.Dispose()
@@ -65,8 +60,7 @@ Public Class SynchroGmailTests
     ''' <summary>Le compte (son dossier local et le jeton de connexion enregistré), comme le README l'indique.</summary>
     Private Shared Function Compte(ByVal strLogin As String) As ContactsRequest
         Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("GOOGLE_STUB_DIR"), strLogin))
-        Directory.CreateDirectory(Path.GetDirectoryName(m_str_Jeton))
-        File.WriteAllText(m_str_Jeton, "{""access_token"":""" & strLogin & """,""token_type"":""Bearer"",""expires_in"":3153600000,""refresh_token"":""local"",""scope"":""https://www.googleapis.com/auth/contacts https://www.googleapis.com/auth/calendar"",""Issued"":""2026-01-01T00:00:00.000+00:00"",""IssuedUtc"":""2026-01-01T00:00:00.000Z""}")
+        PoserJeton(strLogin)
         Return New ContactsRequest(New RequestSettings("Valnenia", strLogin, ""))
     End Function
 
