@@ -173,7 +173,7 @@ Public Class PanelAide
             ' lancer l'application externe
             Dim myProcess As Process = New Process()
             ' The tool is resolved next to the running executable, not from the working directory.
-            Dim myprocessinfo As ProcessStartInfo = New ProcessStartInfo(Application.StartupPath & "\licence.exe")
+            Dim myprocessinfo As ProcessStartInfo = New ProcessStartInfo(IO.Path.Combine(Application.StartupPath, "licence.exe"))
 
             myProcess.StartInfo = myprocessinfo
             myProcess.Start()

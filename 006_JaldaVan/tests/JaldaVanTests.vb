@@ -98,18 +98,30 @@ Public Class JaldaVanTests
 
     <Fact>
     Public Sub J1_ElementLicence_DemarreLicenceExe()
-        ' Un licence.exe de remplacement (script) à côté du programme : il crée le fichier témoin.
+        ' Un licence.exe de remplacement (programme .NET) dans le dossier du programme : il écrit son
+        ' dossier de base dans le fichier témoin.
         Dim strTemoin = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Dim ficLicence = EcrireFichier("licence.exe", "#!/bin/sh" & vbLf & "touch '" & strTemoin & "'" & vbLf)
-        Diagnostics.Process.Start("chmod", "+x """ & ficLicence.FullName & """").WaitForExit()
+        EcrireFichier("licence.exe", "")
+        Dim assemblage = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("licence"), Emit.AssemblyBuilderAccess.Save, Application.StartupPath)
+        Dim programme = assemblage.DefineDynamicModule("licence", "licence.exe").DefineType("Programme", TypeAttributes.Public)
+        Dim main = programme.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
+        Dim il = main.GetILGenerator()
+        il.Emit(Emit.OpCodes.Ldstr, strTemoin)
+        il.Emit(Emit.OpCodes.Call, GetType(AppDomain).GetProperty("CurrentDomain").GetGetMethod())
+        il.Emit(Emit.OpCodes.Callvirt, GetType(AppDomain).GetProperty("BaseDirectory").GetGetMethod())
+        il.Emit(Emit.OpCodes.Call, GetType(File).GetMethod("WriteAllText", {GetType(String), GetType(String)}))
+        il.Emit(Emit.OpCodes.Ret)
+        programme.CreateType()
+        assemblage.SetEntryPoint(main)
+        assemblage.Save("licence.exe")
 
         Element(Montrer(New PanelAide()), "ButtonItemlicence").PerformClick()
 
-        For i = 1 To 50
-            If File.Exists(strTemoin) Then Exit For
+        For i = 1 To 100
+            If File.Exists(strTemoin) AndAlso New FileInfo(strTemoin).Length > 0 Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Assert.True(File.Exists(strTemoin))
+        Assert.Equal(Application.StartupPath & Path.DirectorySeparatorChar, File.ReadAllText(strTemoin))
         File.Delete(strTemoin)
     End Sub
 
