@@ -279,7 +279,7 @@ Partial Public Class Synchronisation_Contact
 
             Dim ListOfContact As List(Of Dst_Contacts.CONTACTRow) = Nothing
             If mOptionsSynchroContactGmail.blnSynchroniserContactsArchives = False Then
-                ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select("Archive <> 1"), Dst_Contacts.CONTACTRow()).ToList
+                ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select("Archive IS NULL OR Archive <> 1"), Dst_Contacts.CONTACTRow()).ToList
             Else
                 ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select(), Dst_Contacts.CONTACTRow()).ToList
             End If
@@ -336,7 +336,7 @@ Partial Public Class Synchronisation_Contact
                 StrDernierLogContacts.Append("Création des contacts Valnenia dans Gmail..." & vbCrLf)
                 Dim ListOfContact As List(Of Dst_Contacts.CONTACTRow) = Nothing
                 If mOptionsSynchroContactGmail.blnSynchroniserContactsArchives = False Then
-                    ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select("Archive <> 1"), Dst_Contacts.CONTACTRow()).ToList
+                    ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select("Archive IS NULL OR Archive <> 1"), Dst_Contacts.CONTACTRow()).ToList
                 Else
                     ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select(), Dst_Contacts.CONTACTRow()).ToList
                 End If
@@ -372,7 +372,7 @@ Partial Public Class Synchronisation_Contact
                 '# On va l'analyser et verifer avec la table des contact Valnenia pour voir l'action à réaliser
                 Dim ListOfContact As List(Of Dst_Contacts.CONTACTRow) = Nothing
                 If mOptionsSynchroContactGmail.blnSynchroniserContactsArchives = False Then
-                    ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select("Archive <> 1"), Dst_Contacts.CONTACTRow()).ToList
+                    ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select("Archive IS NULL OR Archive <> 1"), Dst_Contacts.CONTACTRow()).ToList
                 Else
                     ListOfContact = DirectCast(Dst_Contacts1.CONTACT.Select(), Dst_Contacts.CONTACTRow()).ToList
                 End If

@@ -51,6 +51,13 @@ Partial Public Class Synchronisation_Contact
                 If Tnom.str_Nom IsNot Nothing AndAlso Tnom.str_Nom <> "" Then .Nom = Tnom.str_Nom Else .SetNomNull()
                 If Tnom.str_Prenom IsNot Nothing AndAlso Tnom.str_Prenom <> "" Then .Prenom = Tnom.str_Prenom Else .SetPrenomNull()
                 '''''' MAILS
+                ' Comme MajContactGmail vide les listes de Gmail avant de les remplir, un contact existant
+                ' reprend les téléphones et les mails secondaires de Gmail sans garder les anciens.
+                If Not blncasnouveau Then
+                    For Each strColonne In {"Mail_2", "Mail_3", "Tel_Bureau", "Tel_Bureau_2", "Tel_Domicile", "Tel_Domicile_2", "Tel_Mobile", "Tel_Mobile_2", "Tel_Telecopie", "Tel_Telecopie_2"}
+                        .Item(strColonne) = DBNull.Value
+                    Next
+                End If
                 For Each email As EMail In ocontact.Emails
                     ' E-mails with a Rel fill the Mail columns. E-mails with no Rel but a label
                     ' become contact persons.
@@ -227,7 +234,7 @@ finTele_interlocuteur:
                 Next
                 '''''''''' AUTRES CHAMPS
                 For Each olog As Google.GData.Extensions.Organization In ocontact.Organizations
-                    If olog.Name IsNot Nothing Then .Fonction = olog.Name
+                    If olog.Title IsNot Nothing Then .Fonction = olog.Title
                     If olog.Name IsNot Nothing Then .Societe = olog.Name
                     Exit For
                 Next

@@ -39,8 +39,8 @@ Public Class SynchroGmailTests
         End Using
         Executer("INSERT INTO CONTACT (Nom, Prenom, Affiche_Comme, Mail_1, Tel_Bureau, Rue_Bureau, CP_Bureau, Ville_Bureau, Societe, Image, Archive, DateModifInfosContactspourSynchro) VALUES ('DUPONT', 'Jean', 'DUPONT Jean', 'jean@dupont.fr', '0102030405', '1 rue Haute', '75001', 'Paris', 'Dupont SA', @p0, 0, @p1)", image, dateAncienne)
         Executer("INSERT INTO CONTACT (Nom, Affiche_Comme, Archive, DateModifInfosContactspourSynchro) VALUES ('MARTIN', 'MARTIN Paul', 1, @p0)", dateAncienne)
-        Executer("INSERT INTO CONTACT (Nom, Affiche_Comme, Mail_1, Categories, Archive, DateModifInfosContactspourSynchro) VALUES ('DURAND', 'DURAND Marie', 'marie@durand.fr', '#3#;', 0, @p0)", dateAncienne)
-        Executer("INSERT INTO CONTACT (Nom, Affiche_Comme, Archive, DateModifInfosContactspourSynchro) VALUES ('LEROY', 'LEROY Luc', 0, @p0)", dateAncienne)
+        Executer("INSERT INTO CONTACT (Nom, Affiche_Comme, Mail_1, Mail_2, Tel_Domicile, Societe, Fonction, Categories, Archive, DateModifInfosContactspourSynchro) VALUES ('DURAND', 'DURAND Marie', 'marie@durand.fr', 'marie@ancien.fr', '0144444444', 'Durand SARL', 'Gérante', '#3#;', 0, @p0)", dateAncienne)
+        Executer("INSERT INTO CONTACT (Nom, Affiche_Comme, Archive, DateModifInfosContactspourSynchro) VALUES ('LEROY', 'LEROY Luc', NULL, @p0)", dateAncienne)
         Executer("INSERT INTO CONTACT_INTERLOCUTEUR (Libelle, IdContact, Mail, Telephone) SELECT 'Sophie', IdContact, 'sophie@leroy.fr', '0611111111' FROM CONTACT WHERE Nom = 'LEROY'")
         Executer("INSERT INTO CONTACT_INTERLOCUTEUR (Libelle, IdContact, Mail) SELECT 'Marc', IdContact, 'marc@leroy.fr' FROM CONTACT WHERE Nom = 'LEROY'")
     End Sub
@@ -134,7 +134,7 @@ Public Class SynchroGmailTests
 #End Region
 
     ''' <summary>
-    ''' Première synchronisation : le compte, le groupe et les contacts non archivés avec leurs champs,
+    ''' Première synchronisation : le compte, le groupe et les contacts non archivés (Archive à 0 ou NULL) avec leurs champs,
     ''' la barre et le journal ; puis une synchronisation dans les deux sens.
     ''' </summary>
     <Fact>
@@ -161,12 +161,14 @@ Public Class SynchroGmailTests
         ' Sans programme d'ouverture (xdg-open) sur cette machine, Process.Start échoue et un message le dit.
         Assert.Equal({"Ouvrir Journal", "Ouvrir Lien gmail"}, m_str_Messages.Select(Function(m) m.Substring(0, m.IndexOf(" : "))))
 
-        ' Un téléphone changé dans la base, un e-mail changé dans Gmail, un contact ajouté dans Gmail,
+        ' Un téléphone changé dans la base ; les e-mails, le téléphone et la fonction changés dans Gmail ; un contact ajouté dans Gmail,
         ' le dernier contact de la base supprimé (son id n'est pas repris) et un contact désarchivé
         Executer("UPDATE CONTACT SET Tel_Bureau = '0999999999', DateModifInfosContactspourSynchro = @p0 WHERE Nom = 'DUPONT'", Now)
         Dim durand = contacts("DURAND Marie")
-        durand.Emails.Single.Address = "marie.durand@exemple.fr"
-        durand.Emails.Add(New EMail("m.durand@exemple.fr") With {.Rel = ContactsRelationships.IsWork})
+        durand.Emails.Single(Function(m) m.Primary).Address = "marie.durand@exemple.fr"
+        durand.Emails.Single(Function(m) Not m.Primary).Address = "m.durand@exemple.fr"
+        durand.Phonenumbers.Single.Value = "0155555555"
+        durand.Organizations.Single.Title = "Directrice"
         cr.Update(durand)
         Dim anne As New Contact
         anne.Name.FullName = "BERNARD Anne"
@@ -184,6 +186,10 @@ Public Class SynchroGmailTests
         Assert.Equal("marie.durand@exemple.fr", Executer("SELECT Mail_1 FROM CONTACT WHERE Nom = 'DURAND'"))
         Assert.Equal("m.durand@exemple.fr", Executer("SELECT Mail_2 FROM CONTACT WHERE Nom = 'DURAND'"))
         Assert.Equal(DBNull.Value, Executer("SELECT Mail_3 FROM CONTACT WHERE Nom = 'DURAND'"))
+        Assert.Equal("0155555555", Executer("SELECT Tel_Domicile FROM CONTACT WHERE Nom = 'DURAND'"))
+        Assert.Equal(DBNull.Value, Executer("SELECT Tel_Domicile_2 FROM CONTACT WHERE Nom = 'DURAND'"))
+        Assert.Equal("Directrice", Executer("SELECT Fonction FROM CONTACT WHERE Nom = 'DURAND'"))
+        Assert.Equal("Durand SARL", Executer("SELECT Societe FROM CONTACT WHERE Nom = 'DURAND'"))
         Assert.Equal(Executer("SELECT IdContact FROM CONTACT WHERE Nom = 'BERNARD' AND Prenom = 'Anne'").ToString, IdValnenia(contacts("BERNARD Anne")))
         Assert.Equal(Executer("SELECT IdContact FROM CONTACT WHERE Nom = 'MARTIN'").ToString, IdValnenia(contacts("MARTIN Paul")))
         Assert.True(CDate(Executer("SELECT LastmailUpdate FROM SYNCHRO_GMAIL WHERE Compte = 'contacts.s2@gmail.com'")) > datePremiere)
