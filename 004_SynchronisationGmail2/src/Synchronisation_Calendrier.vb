@@ -718,6 +718,7 @@ res2:
                             'ON SUPPRIME DE GMAIL'
                             'SUPPRIMER CET EVENT'
                             StrDernierLogCalendrier.Append("     => SUPPR dans Gmail" & vbCrLf)
+                            service.Events.Delete(strIdCalendrierValnenia, entry.Id).Execute()
                         Else
                             'LE RDV GMAIL A ETE CREE A PARTIR DE GMAIL ET IL EST NOUVEAU'
                             'ON AJOUTE A VALNENIA'
@@ -1072,21 +1073,11 @@ res3:
         Try
             Dim resultStr As String = Nothing
 
-            If entry.ExtendedProperties Is Nothing Then
+            If entry.ExtendedProperties Is Nothing OrElse entry.ExtendedProperties.Shared Is Nothing Then
                 Return Nothing
             End If
-            For Each oject As Object In entry.ExtendedProperties.Shared
-                If TypeOf oject Is Google.GData.Extensions.ExtendedProperty Then
-                    Dim extprop As Google.GData.Extensions.ExtendedProperty = TryCast(oject, Google.GData.Extensions.ExtendedProperty)
-
-                    'C'EST UN RDV VALNENIA'
-                    If String.Compare(extprop.Name, "OI") = 0 Then
-                        resultStr = extprop.Value
-
-                        Exit For
-                    End If
-                End If
-            Next
+            'C'EST UN RDV VALNENIA'
+            entry.ExtendedProperties.Shared.TryGetValue("OI", resultStr)
             Return resultStr
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, "GetValneniaId", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1246,7 +1237,7 @@ res3:
     Private Sub SetValneniaId(ByVal entry As [Event], ByVal IdValnenia As Integer)
 
         Try
-            'SUPPRESSION FONCTION'
+            entry.ExtendedProperties = New [Event].ExtendedPropertiesData With {.Shared = New Dictionary(Of String, String) From {{"OI", IdValnenia.ToString}}}
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, "SetValneniaId", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -1393,6 +1384,8 @@ res3:
 				End Try
 			End If
 
+			' L'Id Valnenia suit l'event : la synchronisation suivante sait qu'il vient de Valnenia.
+			SetValneniaId(_Event, CType(rdvValnenia.CustomFields.Item("Id"), Integer))
 			' IdCalendrierValneniaGMAIL reads the same field, strIdCalendrierValnenia, that
 			' CreerCalendrierValneniaDansGmail filled.
 			Dim CalendarRequestListe As New EventsResource.InsertRequest(Me.service, _Event, IdCalendrierValneniaGMAIL)
@@ -1548,11 +1541,11 @@ Continueboucle:
                 Dim ValneniaModifie As Date = CType(Apt.CustomFields.Item("DateModif"), Date)
                 Dim Diff As TimeSpan = ValneniaModifie.Subtract(CType(googleEntry.Updated, Date))
 
-                If Diff.Days > 0 Or Diff.Minutes > 0 Or Diff.Seconds > 5 Then
+                If Diff.Days > 0 Or Diff.Hours > 0 Or Diff.Minutes > 0 Or Diff.Seconds > 5 Then
 
                     Return TypeComparaisonRecent.Valnenia
 
-                ElseIf Diff.Days < 0 Or Diff.Minutes < 0 Or Diff.Seconds < 5 Then
+                ElseIf Diff.Days < 0 Or Diff.Hours < 0 Or Diff.Minutes < 0 Or Diff.Seconds < 5 Then
 
                     Return TypeComparaisonRecent.Gmail
                 Else

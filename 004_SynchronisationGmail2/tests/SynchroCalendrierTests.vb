@@ -195,6 +195,45 @@ Public Class SynchroCalendrierTests
         Assert.Empty(Erreurs)
     End Sub
 
+    ''' <summary>
+    ''' Un rendez-vous supprimé de la base, puis un autre qu'un filtre de catégorie laisse désormais de
+    ''' côté : leurs événements, qui portent leur Id Valnenia, sont supprimés de Google au lieu d'être
+    ''' réimportés ; un événement créé dans Google est toujours importé.
+    ''' </summary>
+    <Fact>
+    Public Sub UnRendezVousSupprimeOuFiltreDansLaBaseQuitteGoogle()
+        Synchroniser()
+        Executer("DELETE FROM RENDEZVOUS WHERE Sujet = 'Réunion'")
+        ModifierEvenements(Sub(lst) lst.Add(New [Event] With {.Id = "nouveau0002", .Summary = "Visite client", .Status = "confirmed", .Updated = Now,
+                                            .Start = New EventDateTime With {.DateTime = m_dtmDemain.AddHours(14)},
+                                            .End = New EventDateTime With {.DateTime = m_dtmDemain.AddHours(15)}}))
+
+        Assert.Equal(Color.DarkBlue, Synchroniser("RessourceDefaut=Moi"))
+        Assert.Equal({"Point chantier", "Visite client"}, Evenements.Select(Function(e) e.Summary).OrderBy(Function(s) s))
+        Assert.Equal(0, CInt(Executer("SELECT COUNT(*) FROM RENDEZVOUS WHERE Sujet = 'Réunion'")))
+        Assert.Equal(1, CInt(Executer("SELECT COUNT(*) FROM RENDEZVOUS WHERE Sujet = 'Visite client'")))
+        Assert.Contains("=> SUPPR dans Gmail", m_str_Journal)
+
+        Dim intConges = CInt(Executer("SELECT Id FROM RENDEZVOUS_CATEGORIES WHERE Libelle = 'Congés'"))
+        Assert.Equal(Color.DarkBlue, Synchroniser("RessourceDefaut=Moi", "Categories=" & intConges))
+        Assert.Equal({"Congés", "Visite client"}, Evenements.Select(Function(e) e.Summary).OrderBy(Function(s) s))
+        Assert.Equal(4, CInt(Executer("SELECT COUNT(*) FROM RENDEZVOUS")))
+        Assert.Empty(Erreurs)
+    End Sub
+
+    ''' <summary>Un rendez-vous changé 2 h 00 min 02 s après la mise à jour de son événement est le plus récent : il part vers Google.</summary>
+    <Fact>
+    Public Sub UnRendezVousChangeDesHeuresApresSonEvenementGagne()
+        Synchroniser()
+        Dim dtmEvenement = Evenements.Single(Function(e) e.Summary = "Réunion").Updated.Value
+        Executer("UPDATE RENDEZVOUS SET Datedebut = @p0, Datefin = @p1, DateModif = @p2 WHERE Sujet = 'Réunion'", m_dtmDemain.AddHours(16), m_dtmDemain.AddHours(17), dtmEvenement.Add(New TimeSpan(2, 0, 2)))
+
+        Assert.Equal(Color.DarkBlue, Synchroniser())
+
+        Assert.Equal(m_dtmDemain.AddHours(16), Evenements.Single(Function(e) e.Summary = "Réunion").Start.DateTime.Value)
+        Assert.Equal(m_dtmDemain.AddHours(16), CDate(Executer("SELECT Datedebut FROM RENDEZVOUS WHERE Sujet = 'Réunion'")))
+    End Sub
+
     ''' <summary>Sans client_secret.json la connexion échoue : libellé rouge, journal de l'erreur, rien de synchronisé.</summary>
     <Fact>
     Public Sub UneConnexionImpossibleLeDitEnRouge()
