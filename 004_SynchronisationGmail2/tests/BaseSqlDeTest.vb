@@ -25,6 +25,9 @@ Public MustInherit Class BaseSqlDeTest
     Private Shared ReadOnly m_str_Jeton As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), ".credentials/Valnenia.json/Google.Apis.Auth.OAuth2.Responses.TokenResponse-user")
     Private ReadOnly m_str_JetonAvant As String = If(File.Exists(m_str_Jeton), File.ReadAllText(m_str_Jeton), Nothing)
 
+    ''' <summary>Le dossier temporaire de ce test, créé au début et effacé à la fin.</summary>
+    Protected ReadOnly Property Dossier As String
+
     ''' <summary>La chaîne de connexion à la base de ce test (celle que My.Settings.Valnenia5ConnectionString rend).</summary>
     Protected ReadOnly Property ChaineConnexion As String
 #End Region
@@ -33,6 +36,8 @@ Public MustInherit Class BaseSqlDeTest
 
     Protected Sub New()
         If Environment.GetEnvironmentVariable("TEMP") Is Nothing Then Environment.SetEnvironmentVariable("TEMP", Path.GetTempPath())
+        Dossier = Path.Combine(Path.GetTempPath(), Me.GetType.Name & "_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Dossier)
         File.Copy(m_str_Modele.Value, m_str_Fichier)
         m_Serveur = Lancer(False, "0", m_str_Fichier)
         Dim strLigne As String = m_Serveur.StandardOutput.ReadLine()
@@ -58,6 +63,7 @@ Public MustInherit Class BaseSqlDeTest
         End Try
         Try
             File.Delete(m_str_Fichier)
+            Directory.Delete(Dossier, True)
         Catch
         End Try
     End Sub
@@ -77,10 +83,17 @@ Public MustInherit Class BaseSqlDeTest
         End Using
     End Function
 
-    ''' <summary>Le client_secret.json de la connexion Google dans le dossier de travail, comme le README l'indique.</summary>
-    Protected Shared Sub PoserClientSecret(ByVal strDossier As String)
-        File.WriteAllText(Path.Combine(strDossier, "client_secret.json"), "{""installed"":{""client_id"":""local.apps.googleusercontent.com"",""client_secret"":""local"",""auth_uri"":""https://accounts.google.com/o/oauth2/auth"",""token_uri"":""https://oauth2.googleapis.com/token"",""redirect_uris"":[""http://localhost""]}}")
-    End Sub
+    ''' <summary>
+    ''' Le dossier de travail "travail" avec le client_secret.json de la connexion Google, et le dossier
+    ''' "google" des comptes locaux (GOOGLE_STUB_DIR), comme le README l'indique ; rend le dossier de travail.
+    ''' </summary>
+    Protected Function PreparerDossiersGoogle() As String
+        Dim strTravail As String = Path.Combine(Dossier, "travail")
+        Directory.CreateDirectory(strTravail)
+        Environment.SetEnvironmentVariable("GOOGLE_STUB_DIR", Path.Combine(Dossier, "google"))
+        File.WriteAllText(Path.Combine(strTravail, "client_secret.json"), "{""installed"":{""client_id"":""local.apps.googleusercontent.com"",""client_secret"":""local"",""auth_uri"":""https://accounts.google.com/o/oauth2/auth"",""token_uri"":""https://oauth2.googleapis.com/token"",""redirect_uris"":[""http://localhost""]}}")
+        Return strTravail
+    End Function
 
     ''' <summary>Le jeton enregistré du courtier Google pour ce login, comme le README l'indique.</summary>
     Protected Shared Sub PoserJeton(ByVal strLogin As String)

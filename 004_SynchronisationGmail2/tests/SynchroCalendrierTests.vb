@@ -17,7 +17,6 @@ Public Class SynchroCalendrierTests
 
 #Region "Déclarations"
     Private Const m_str_Compte As String = "agenda.s4@gmail.com"
-    Private ReadOnly m_str_Dossier As String = Path.Combine(Path.GetTempPath(), "SynchroCalendrierTests_" & Guid.NewGuid.ToString("N"))
     Private ReadOnly m_str_Travail As String
     Private ReadOnly m_str_Messages As New List(Of String)
     Private ReadOnly m_dtmDemain As Date = Now.Date.AddDays(1)
@@ -33,12 +32,9 @@ Public Class SynchroCalendrierTests
     ''' "Visite" (ressource filtrée).
     ''' </summary>
     Public Sub New()
-        m_str_Travail = Path.Combine(m_str_Dossier, "travail")
-        Directory.CreateDirectory(m_str_Travail)
-        PoserClientSecret(m_str_Travail)
-        Environment.SetEnvironmentVariable("GOOGLE_STUB_DIR", Path.Combine(m_str_Dossier, "google"))
-        Environment.SetEnvironmentVariable("TEMP", m_str_Dossier)
-        Directory.CreateDirectory(Path.Combine(m_str_Dossier, "google", m_str_Compte))
+        m_str_Travail = PreparerDossiersGoogle()
+        Environment.SetEnvironmentVariable("TEMP", Dossier)
+        Directory.CreateDirectory(Path.Combine(Dossier, "google", m_str_Compte))
         PoserJeton(m_str_Compte)
 
         Executer("INSERT INTO RENDEZVOUS_CATEGORIES (Libelle, Estprivee) VALUES ('Chantier', 0)")
@@ -53,14 +49,6 @@ Public Class SynchroCalendrierTests
         Rdv("Point chantier", 8, intChantier, 1, "agenda", strSemaine, Nothing)
         Rdv("Congés", 12, intConges, 0, "agenda", Nothing, Nothing)
         Rdv("Visite", 15, 0, 0, "autre", Nothing, Nothing)
-    End Sub
-
-    Public Overrides Sub Dispose()
-        Try
-            Directory.Delete(m_str_Dossier, True)
-        Catch
-        End Try
-        MyBase.Dispose()
     End Sub
 
 #End Region

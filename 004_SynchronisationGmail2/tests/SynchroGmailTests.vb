@@ -17,7 +17,6 @@ Public Class SynchroGmailTests
     Inherits BaseSqlDeTest
 
 #Region "Déclarations"
-    Private ReadOnly m_str_Dossier As String = Path.Combine(Path.GetTempPath(), "SynchroGmailTests_" & Guid.NewGuid.ToString("N"))
     Private ReadOnly m_str_Travail As String
     Private ReadOnly m_str_Messages As New List(Of String)
     Private m_str_Journal As String
@@ -27,10 +26,7 @@ Public Class SynchroGmailTests
 
     ''' <summary>Le compte Google local, le dossier de travail avec client_secret.json et les quatre contacts.</summary>
     Public Sub New()
-        m_str_Travail = Path.Combine(m_str_Dossier, "travail")
-        Directory.CreateDirectory(m_str_Travail)
-        PoserClientSecret(m_str_Travail)
-        Environment.SetEnvironmentVariable("GOOGLE_STUB_DIR", Path.Combine(m_str_Dossier, "google"))
+        m_str_Travail = PreparerDossiersGoogle()
 
         Dim image As Byte(), dateAncienne As New Date(2026, 1, 1)
         Using bmp As New Bitmap(2, 2), ms As New MemoryStream
@@ -43,14 +39,6 @@ Public Class SynchroGmailTests
         Executer("INSERT INTO CONTACT (Nom, Affiche_Comme, Archive, DateModifInfosContactspourSynchro) VALUES ('LEROY', 'LEROY Luc', NULL, @p0)", dateAncienne)
         Executer("INSERT INTO CONTACT_INTERLOCUTEUR (Libelle, IdContact, Mail, Telephone) SELECT 'Sophie', IdContact, 'sophie@leroy.fr', '0611111111' FROM CONTACT WHERE Nom = 'LEROY'")
         Executer("INSERT INTO CONTACT_INTERLOCUTEUR (Libelle, IdContact, Mail) SELECT 'Marc', IdContact, 'marc@leroy.fr' FROM CONTACT WHERE Nom = 'LEROY'")
-    End Sub
-
-    Public Overrides Sub Dispose()
-        Try
-            Directory.Delete(m_str_Dossier, True)
-        Catch
-        End Try
-        MyBase.Dispose()
     End Sub
 
 #End Region

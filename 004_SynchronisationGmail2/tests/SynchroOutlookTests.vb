@@ -14,8 +14,7 @@ Public Class SynchroOutlookTests
     Inherits BaseSqlDeTest
 
 #Region "Déclarations"
-    Private ReadOnly m_str_Dossier As String = Path.Combine(Path.GetTempPath(), "SynchroOutlookTests_" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly m_str_Outlook As String = Path.Combine(m_str_Dossier, "outlook.xml")
+    Private ReadOnly m_str_Outlook As String = Path.Combine(Dossier, "outlook.xml")
     Private ReadOnly m_str_Messages As New List(Of String)
     Private ReadOnly m_dte_Ancienne As New Date(2026, 1, 5, 10, 0, 0)
 #End Region
@@ -23,17 +22,12 @@ Public Class SynchroOutlookTests
 #Region "Préparation"
 
     Public Sub New()
-        Directory.CreateDirectory(m_str_Dossier)
         Environment.SetEnvironmentVariable("OUTLOOK_FICHIER", m_str_Outlook)
         Executer("INSERT INTO CONTACT_CATEGORIES (Libelle, Couleur) VALUES ('Clients', -65536)")
     End Sub
 
     Public Overrides Sub Dispose()
         Environment.SetEnvironmentVariable("OUTLOOK_FICHIER", Nothing)
-        Try
-            Directory.Delete(m_str_Dossier, True)
-        Catch
-        End Try
         MyBase.Dispose()
     End Sub
 
