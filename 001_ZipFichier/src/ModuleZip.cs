@@ -49,10 +49,12 @@ namespace ZipFichier
                                 s.Write(data, 0, data.Length);
                                 // The whole file was already written from data, so the stream sits
                                 // at its end and this copy finds nothing more to add.
-                                ICSharpCode.SharpZipLib.Core.StreamUtils.Copy(io, s, data);
+                                ICSharpCode.SharpZipLib.Core.StreamUtils.Copy(io, s, new byte[4096]);
                             }
                             catch (Exception ex)
                             {
+                                Interaction.MsgBox(ex.Message, MsgBoxStyle.Critical, "CompresseEnfichierZip");
+                                return false;
                             }
                             finally
                             {

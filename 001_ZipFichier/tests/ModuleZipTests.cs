@@ -89,5 +89,14 @@ namespace ZipFichier.Tests
             Assert.Equal("CompresseEnfichierZip", FermerBoiteMessage(() => ModuleZip.CompresseEnfichierZip(Fichier("absent.txt"), zip, 5, ""), out var resultat));
             Assert.False(resultat);
         }
+
+        [Fact]
+        public void Z1_EntreeRefusee_AfficheLeMessageEtRendFaux()
+        {
+            // un commentaire d'entrée de plus de 65 535 caractères est refusé par le format zip
+            var source = Fichier("notes.txt", "abc");
+            Assert.Equal("CompresseEnfichierZip", FermerBoiteMessage(() => ModuleZip.CompresseEnfichierZip(source, Fichier("out.zip"), 5, new string('x', 70000)), out var resultat));
+            Assert.False(resultat);
+        }
     }
 }
