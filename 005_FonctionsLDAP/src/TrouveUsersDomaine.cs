@@ -223,7 +223,7 @@ public class TrouveUsersDomaine
             directoryEntry2.CommitChanges();
             DirectorySearcher directorySearcher = new DirectorySearcher(directoryEntry)
             {
-                Filter = "(&(objectCategory=Group)(CN=Administrateurs))"
+                Filter = "(&(objectCategory=Group)(CN=" + EchapperFiltre(USER_GROUP) + "))"
             };
             SearchResultCollection searchResultCollection = directorySearcher.FindAll();
             IEnumerator enumerator = default(IEnumerator);
@@ -294,6 +294,28 @@ public class TrouveUsersDomaine
                 sb.Append('\\');
             }
             sb.Append(c);
+        }
+        return sb.ToString();
+    }
+
+    private static string EchapperFiltre(string valeur)
+    {
+        if (string.IsNullOrEmpty(valeur))
+        {
+            return valeur;
+        }
+        StringBuilder sb = new StringBuilder();
+        foreach (char c in valeur)
+        {
+            switch (c)
+            {
+                case '\\': sb.Append("\\5c"); break;
+                case '*': sb.Append("\\2a"); break;
+                case '(': sb.Append("\\28"); break;
+                case ')': sb.Append("\\29"); break;
+                case '\0': sb.Append("\\00"); break;
+                default: sb.Append(c); break;
+            }
         }
         return sb.ToString();
     }

@@ -56,6 +56,18 @@ namespace FonctionsLDAP.Tests
             Assert.Equal("66048", (string)entrees[2].Element("userAccountControl"));
             Assert.NotNull(entrees[2].Element("unicodePwd"));
 
+            // un autre groupe demandé : le compte y entre, pas chez les Administrateurs
+            XDocument doc = XDocument.Load(str);
+            doc.Root.Add(new XElement("entree", new XElement("distinguishedName", "CN=Comptables,CN=Users,DC=cabinet,DC=local"),
+                new XElement("objectCategory", "CN=Group,CN=Schema,CN=Configuration,DC=cabinet,DC=local"),
+                new XElement("cn", "Comptables"), new XElement("sAMAccountName", "Comptables")));
+            doc.Save(str);
+            string strNom2 = "Anne Roux";
+            Assert.Equal(TrouveUsersDomaine.ReponseCreateUser.Reussi, ldap.AjouterUser(ref strNom2, "", "Secret1!", "Comptables"));
+            entrees = XDocument.Load(str).Root.Elements("entree").ToArray();
+            Assert.Equal("cn=Luc Petit,DC=cabinet,DC=local", (string)entrees[0].Elements("member").Single());
+            Assert.Equal("cn=Anne Roux,DC=cabinet,DC=local", (string)entrees[3].Element("member"));
+
             // le même nom une seconde fois
             Assert.Equal(TrouveUsersDomaine.ReponseCreateUser.Deja_Existant, ldap.AjouterUser(ref strNom, "Comptable", "x", ""));
         }
