@@ -21,7 +21,7 @@ public class TrouveUsersDomaine
                 .Properties["distinguishedName"]
                 .Value
                 .ToString();
-            int num2 = Strings.InStr(
+            int intDebutDC = Strings.InStr(
                 distinguishedName,
                 "DC=",
                 CompareMethod.Binary
@@ -29,7 +29,7 @@ public class TrouveUsersDomaine
             str = Strings.Replace(
                 Strings.Mid(
                     distinguishedName,
-                    num2 + 3
+                    intDebutDC + 3
                 ),
                 ",DC=",
                 ".",
@@ -41,20 +41,18 @@ public class TrouveUsersDomaine
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception ex4 = ex;
             try
             {
                 str = ActiveDirectorySite.GetComputerSite().Domains[0].Name;
                 ProjectData.ClearProjectError();
             }
-            catch (Exception ex5)
+            catch (Exception ex2)
             {
-                ProjectData.SetProjectError(ex5);
-                Exception ex8 = ex5;
+                ProjectData.SetProjectError(ex2);
                 if (!Blnsilence)
                 {
                     Interaction.MsgBox(
-                        ex8.Message,
+                        ex2.Message,
                         MsgBoxStyle.Critical,
                         "Erreur dans la recherche du LDAP"
                     );
@@ -70,14 +68,14 @@ public class TrouveUsersDomaine
     {
         try
         {
-            string text = TrouveNomLDAP(Blnsilence);
-            if (Operators.CompareString(text, "", false) == 0)
+            string strDomaine = TrouveNomLDAP(Blnsilence);
+            if (Operators.CompareString(strDomaine, "", false) == 0)
             {
                 return null;
             }
-            UserTrouve[] array = null;
+            UserTrouve[] arrUsers = null;
             SearchResultCollection searchResultCollection = new DirectorySearcher(
-                new DirectoryEntry("LDAP://" + text)
+                new DirectoryEntry("LDAP://" + strDomaine)
             )
             {
                 Filter = new StringBuilder()
@@ -88,77 +86,75 @@ public class TrouveUsersDomaine
             try
             {
                 enumerator = ((IEnumerable)searchResultCollection).GetEnumerator();
-                while (((IEnumerator)enumerator).MoveNext())
+                while (enumerator.MoveNext())
                 {
                     DirectoryEntry directoryEntry = ((SearchResult)
-                        ((IEnumerator)enumerator).Current).GetDirectoryEntry();
-                    if (array == null)
+                        enumerator.Current).GetDirectoryEntry();
+                    if (arrUsers == null)
                     {
-                        array = new UserTrouve[1];
+                        arrUsers = new UserTrouve[1];
                     }
                     else
                     {
-                        array = (UserTrouve[])
+                        arrUsers = (UserTrouve[])
                             Utils.CopyArray(
-                                (Array)array,
-                                (Array)new UserTrouve[array.GetUpperBound(0) + 1 + 1]
+                                arrUsers,
+                                new UserTrouve[arrUsers.GetUpperBound(0) + 1 + 1]
                             );
                     }
-                    string[] array2 = new string[directoryEntry.Properties.Count + 1];
-                    directoryEntry.Properties.PropertyNames.CopyTo(array2, 0);
                     try
                     {
                         if (directoryEntry.Properties["SAMAccountName"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Account = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Account = Conversions.ToString(
                                 directoryEntry.Properties["SAMAccountName"].Value
                             );
                         }
                         if (directoryEntry.Properties["description"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Description = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Description = Conversions.ToString(
                                 directoryEntry.Properties["description"].Value
                             );
                         }
                         if (directoryEntry.Properties["cn"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Libelle = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Libelle = Conversions.ToString(
                                 directoryEntry.Properties["CN"].Value
                             );
                         }
                         if (directoryEntry.Properties["sn"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Nom = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Nom = Conversions.ToString(
                                 directoryEntry.Properties["sn"].Value
                             );
                         }
                         if (directoryEntry.Properties["givenname"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Prenom = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Prenom = Conversions.ToString(
                                 directoryEntry.Properties["givenname"].Value
                             );
                         }
                         if (directoryEntry.Properties["telephonenumber"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Telephone = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Telephone = Conversions.ToString(
                                 directoryEntry.Properties["telephonenumber"].Value
                             );
                         }
                         if (directoryEntry.Properties["mobile"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Portable = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Portable = Conversions.ToString(
                                 directoryEntry.Properties["mobile"].Value
                             );
                         }
                         if (directoryEntry.Properties["mail"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].Email = Conversions.ToString(
+                            arrUsers[arrUsers.GetUpperBound(0)].Email = Conversions.ToString(
                                 directoryEntry.Properties["mail"].Value
                             );
                         }
                         if (directoryEntry.Properties["whencreated"].Value != null)
                         {
-                            array[array.GetUpperBound(0)].DateEntree = Conversions.ToDate(
+                            arrUsers[arrUsers.GetUpperBound(0)].DateEntree = Conversions.ToDate(
                                 directoryEntry.Properties["whencreated"].Value
                             );
                         }
@@ -166,7 +162,6 @@ public class TrouveUsersDomaine
                     catch (Exception ex)
                     {
                         ProjectData.SetProjectError(ex);
-                        Exception ex5 = ex;
                         ProjectData.ClearProjectError();
                     }
                 }
@@ -178,16 +173,15 @@ public class TrouveUsersDomaine
                     (enumerator as IDisposable).Dispose();
                 }
             }
-            return array;
+            return arrUsers;
         }
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
-            Exception ex7 = ex;
             if (!Blnsilence)
             {
                 Interaction.MsgBox(
-                    ex7.Message,
+                    ex.Message,
                     MsgBoxStyle.Critical,
                     "Erreur dans la recherche des utilisateurs du domaine"
                 );
@@ -206,21 +200,20 @@ public class TrouveUsersDomaine
     {
         try
         {
-            string text = "";
             DirectoryEntry directoryEntry = new DirectoryEntry(
                 "LDAP://" + Environment.UserDomainName
             );
-            DirectoryEntry directoryEntry2 = directoryEntry.Children.Add(
-                "cn=" + EchapperRdn(USER_NAME + text),
+            DirectoryEntry entreeUtilisateur = directoryEntry.Children.Add(
+                "cn=" + EchapperRdn(USER_NAME),
                 "user"
             );
-            directoryEntry2.Properties["SAMAccountName"].Add(USER_NAME + text);
-            directoryEntry2.Properties["sn"].Add(USER_NAME + text);
-            directoryEntry2.Properties["description"].Add(USER_DESCR);
-            directoryEntry2.CommitChanges();
-            directoryEntry2.Invoke("SetPassword", USER_PWD);
-            directoryEntry2.Properties["userAccountControl"].Value = 66048;
-            directoryEntry2.CommitChanges();
+            entreeUtilisateur.Properties["SAMAccountName"].Add(USER_NAME);
+            entreeUtilisateur.Properties["sn"].Add(USER_NAME);
+            entreeUtilisateur.Properties["description"].Add(USER_DESCR);
+            entreeUtilisateur.CommitChanges();
+            entreeUtilisateur.Invoke("SetPassword", USER_PWD);
+            entreeUtilisateur.Properties["userAccountControl"].Value = (int)(AccountControl.NORMAL_ACCOUNT | AccountControl.DONT_EXPIRE_PASSWORD);
+            entreeUtilisateur.CommitChanges();
             DirectorySearcher directorySearcher = new DirectorySearcher(directoryEntry)
             {
                 Filter = "(&(objectCategory=Group)(CN=" + EchapperFiltre(USER_GROUP) + "))"
@@ -230,15 +223,15 @@ public class TrouveUsersDomaine
             try
             {
                 enumerator = ((IEnumerable)searchResultCollection).GetEnumerator();
-                while (((IEnumerator)enumerator).MoveNext())
+                while (enumerator.MoveNext())
                 {
-                    SearchResult searchResult = (SearchResult)((IEnumerator)enumerator).Current;
+                    SearchResult searchResult = (SearchResult)enumerator.Current;
                     if (
                         searchResult.GetDirectoryEntry().Properties["SAMAccountName"].Value
                         != null
                     )
                     {
-                        searchResult.GetDirectoryEntry().Invoke("Add", directoryEntry2.Path);
+                        searchResult.GetDirectoryEntry().Invoke("Add", entreeUtilisateur.Path);
                     }
                 }
             }
@@ -251,26 +244,24 @@ public class TrouveUsersDomaine
             }
             return ReponseCreateUser.Reussi;
         }
-        catch (DirectoryServicesCOMException ex2)
+        catch (DirectoryServicesCOMException ex)
         {
-            ProjectData.SetProjectError(ex2);
-            DirectoryServicesCOMException ex5 = ex2;
-            if (ex5.ErrorCode == -2147019886)
+            ProjectData.SetProjectError(ex);
+            if (ex.ErrorCode == -2147019886)
             {
                 ReponseCreateUser result = ReponseCreateUser.Deja_Existant;
                 ProjectData.ClearProjectError();
                 return result;
             }
-            m_str_MessageErreur = ex5.Message;
+            m_str_MessageErreur = ex.Message;
             ReponseCreateUser result2 = ReponseCreateUser.Erreur;
             ProjectData.ClearProjectError();
             return result2;
         }
-        catch (Exception ex6)
+        catch (Exception ex)
         {
-            ProjectData.SetProjectError(ex6);
-            Exception ex9 = ex6;
-            m_str_MessageErreur = ex9.Message;
+            ProjectData.SetProjectError(ex);
+            m_str_MessageErreur = ex.Message;
             ReponseCreateUser result3 = ReponseCreateUser.Erreur;
             ProjectData.ClearProjectError();
             return result3;
