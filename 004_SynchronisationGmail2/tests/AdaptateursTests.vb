@@ -83,7 +83,7 @@ Public Class AdaptateursTests
 #Region "Compte Gmail"
 
     ''' <summary>La date de dernière synchronisation du compte (UPDATE SYNCHRO_GMAIL de
-    ''' Synchronisation_Contact.6.vb) ; un compte absent de la table le dit et ne change rien.</summary>
+    ''' Synchronisation_Contact.GroupeGmail.vb) ; un compte absent de la table le dit et ne change rien.</summary>
     <Fact>
     Public Sub DateDeDerniereSynchroEnregistreeParCompte()
         Dim ta As New Dst_Synchro_GmailTableAdapters.SYNCHRO_GMAILTableAdapter
