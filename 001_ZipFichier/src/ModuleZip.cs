@@ -38,7 +38,7 @@ namespace ZipFichier
                             {
                                 // The file is read in one buffer, so its length must fit in an
                                 // int.
-                                var data = new byte[(int)io.Length - 1 + 1];
+                                var data = new byte[(int)io.Length];
                                 var finfo = new FileInfo(nomFichier);
                                 io.Read(data, 0, data.Length);
                                 var entry = new ZipEntry(finfo.Name);

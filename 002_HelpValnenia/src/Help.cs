@@ -225,8 +225,7 @@ namespace Help_Valnenia
 			catch (Exception ex)
 			{
 				ProjectData.SetProjectError(ex);
-				Exception exception1 = ex;
-				MessageErreur(exception1.Message, "Aide", "Afficher_Aide", MessageBoxIcon.Hand);
+				MessageErreur(ex.Message, "Aide", "Afficher_Aide", MessageBoxIcon.Hand);
 				ProjectData.ClearProjectError();
 			}
 		}

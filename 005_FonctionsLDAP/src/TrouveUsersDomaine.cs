@@ -99,7 +99,7 @@ public class TrouveUsersDomaine
                         arrUsers = (UserTrouve[])
                             Utils.CopyArray(
                                 arrUsers,
-                                new UserTrouve[arrUsers.GetUpperBound(0) + 1 + 1]
+                                new UserTrouve[arrUsers.GetUpperBound(0) + 2]
                             );
                     }
                     try
