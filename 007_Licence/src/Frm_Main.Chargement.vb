@@ -326,10 +326,10 @@ Partial Public Class Frm_Main
     Public Sub OnIdle(ByVal sender As Object, ByVal e As EventArgs)
 
         Try
-            ' 20 and &H90 are the Windows virtual-key codes for Caps Lock and Num Lock. This runs
+            ' Keys.CapsLock and Keys.NumLock are the Windows virtual-key codes of these keys. This runs
             ' on every Application.Idle, so the status bar follows the keyboard without a timer.
-            Dim CapLockOn As Boolean = (GetKeyState(20) And &HFFFF) <> 0
-            Dim NumLockOn As Boolean = (GetKeyState(&H90) And &HFFFF) <> 0
+            Dim CapLockOn As Boolean = (GetKeyState(Keys.CapsLock) And &HFFFF) <> 0
+            Dim NumLockOn As Boolean = (GetKeyState(Keys.NumLock) And &HFFFF) <> 0
 
             If CapLockOn Then
                 Text_Verr_Maj.Visibility = BarItemVisibility.Always
