@@ -56,7 +56,7 @@ Public Class AdaptateursTests
 
 #Region "Rendez-vous"
 
-    ''' <summary>FillBy : les rendez-vous qui touchent la fenêtre, plus les séries (Type = 1).</summary>
+    ''' <summary>FillBy : les rendez-vous qui touchent ou couvrent la fenêtre, plus les séries (Type = 1).</summary>
     <Fact>
     Public Sub RendezVousLusSurUneFenetreDeDates()
         Dim ta As New Dst_RDVTableAdapters.RENDEZVOUSTableAdapter
@@ -71,11 +71,17 @@ Public Class AdaptateursTests
             ligne("Type") = rdv.Item3
             tbl.AddRENDEZVOUSRow(ligne)
         Next
+        Dim englobe = tbl.NewRENDEZVOUSRow
+        englobe("Sujet") = "Englobe"
+        englobe("Datedebut") = dtmJour.AddDays(-1)
+        englobe("Datefin") = dtmJour.AddDays(8)
+        englobe("Type") = 0
+        tbl.AddRENDEZVOUSRow(englobe)
         ta.Update(tbl)
 
         Dim lus As New Dst_RDV.RENDEZVOUSDataTable
         ta.FillBy(lus, dtmJour, dtmJour.AddDays(7))
-        Assert.Equal({"Chevauche", "Dedans", "Série"}, lus.Select(Function(r) CStr(r("Sujet"))).OrderBy(Function(s) s))
+        Assert.Equal({"Chevauche", "Dedans", "Englobe", "Série"}, lus.Select(Function(r) CStr(r("Sujet"))).OrderBy(Function(s) s))
     End Sub
 
 #End Region

@@ -285,7 +285,7 @@ Namespace Dst_RDVTableAdapters
                 "t, Journee, Label, Location, NomContactExtra, Rdv_Outlook, Recurrence, Reminder,"& _ 
                 " Ressource, Status, Sujet, Type, DateModif AS Expr1 FROM RENDEZVOUS WHERE ((Date"& _ 
                 "debut >= @From) AND (Datedebut <= @To) OR (Datefin >= @From) AND (Datefin <= @To"& _ 
-                ") OR (Datedebut >= @From) AND (Datefin <= @To) OR (Type = 1)) "
+                ") OR (Datedebut <= @From) AND (Datefin >= @To) OR (Type = 1)) "
             Me._commandCollection(1).CommandType = Global.System.Data.CommandType.Text
             Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@From", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "Datedebut", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
             Me._commandCollection(1).Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@To", Global.System.Data.SqlDbType.DateTime, 8, Global.System.Data.ParameterDirection.Input, 0, 0, "Datedebut", Global.System.Data.DataRowVersion.Current, false, Nothing, "", "", ""))
