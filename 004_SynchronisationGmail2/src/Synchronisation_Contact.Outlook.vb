@@ -210,7 +210,7 @@ Partial Public Class Synchronisation_Contact
             End Try
 
         Catch z As Exception
-
+            XtraMessageBox.Show(z.Message, "Debut Synchronisation Contact", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -263,11 +263,13 @@ Partial Public Class Synchronisation_Contact
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function SynchronisationAvecOutlook() As Boolean
+        Dim blnSynchroLancee As Boolean = False
         Try
             If Me.blnFermer Then Exit Function
 
-            ' This guards against re-entry. The flag is set just below and cleared in Finally, so
-            ' every exit path, including Exit Function, releases it.
+            ' This guards against re-entry. The flag is set just below and cleared in Finally by
+            ' the run that set it, so every exit path of that run, including Exit Function,
+            ' releases it.
             If Me.bln_SynchronisationContactOutlook Then
                 XtraMessageBox.Show("Une synchronisation des contacts Outlook est déjà en cours d'exécution.", "Impossible de lancer une autre synchronisation", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 SynchronisationAvecOutlook = False
@@ -277,6 +279,7 @@ Partial Public Class Synchronisation_Contact
 
             ' The flag is set only after the re-entry check above.
             Me.bln_SynchronisationContactOutlook = True
+            blnSynchroLancee = True
             ' The log restarts on every run and holds only the latest synchronisation.
             Me.StrDernierLogContacts = New System.Text.StringBuilder("DEBUT de la synchronisation : " & Now & vbCrLf)
 
@@ -334,10 +337,13 @@ Partial Public Class Synchronisation_Contact
                 ' its Redemption folder by FolderPath.
                 Dim objNS As Redemption.RDOFolder = Me.maSessionRedemption.GetFolderFromPath(z.FolderPath)
 
-                For Each frsZ As Redemption.RDOContactItem In objNS.Items
+                For Each frsItem As Object In objNS.Items
                     If Me.blnFermer Then Exit Function
 
                     Me.RafraichirAvancement(tEtatAvancement.Avancement, 1)
+
+                    Dim frsZ As Redemption.RDOContactItem = TryCast(frsItem, Redemption.RDOContactItem)
+                    If frsZ Is Nothing Then Continue For
 
                     ' -1 means the contact was not matched or added. Any other id marks a row
                     ' already handled.
@@ -355,12 +361,8 @@ Partial Public Class Synchronisation_Contact
             If Me.blnFermer Then Exit Function
             Me.RafraichirAvancement(tEtatAvancement.Outlook_SynchronisationTermine)
 
-            Try
-                ' A failed save is ignored, and the export to Outlook still runs.
-                Me.ContactTableAdapter1.Update(Me.MesContacts.CONTACT)
-            Catch z As Exception
-
-            End Try
+            ' A failed save ends the run with an error.
+            Me.ContactTableAdapter1.Update(Me.MesContacts.CONTACT)
 
 
             If Me.InformationsOutlook.blnAjouterContactDansOutlook Then
@@ -408,7 +410,13 @@ Partial Public Class Synchronisation_Contact
             ' Errors are reported through the message box above and not rethrown.
             SynchronisationAvecOutlook = False
         Finally
-            Me.bln_SynchronisationContactOutlook = False
+            If blnSynchroLancee Then
+                Me.bln_SynchronisationContactOutlook = False
+                Try
+                    If Me.maSessionRedemption IsNot Nothing AndAlso Me.maSessionRedemption.LoggedOn Then Me.maSessionRedemption.Logoff()
+                Catch
+                End Try
+            End If
         End Try
     End Function
 

@@ -47,6 +47,11 @@ namespace Redemption
             m_Stockage = null;
         }
 
+        public bool LoggedOn
+        {
+            get { return m_Stockage != null; }
+        }
+
         /// <summary>Dossier par son chemin (\\Banque\Dossier\...) ; une erreur s'il n'existe pas.</summary>
         public RDOFolder GetFolderFromPath(string Path)
         {
