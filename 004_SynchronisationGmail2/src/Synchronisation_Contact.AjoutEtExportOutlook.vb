@@ -531,9 +531,10 @@ Partial Public Class Synchronisation_Contact
 
                             Dim Donnees As Byte() = Nothing
                             Using ms As New MemoryStream()
-                                Dim imgImage As Image = Image.FromFile(Nom_Fichier_Temporaire)
-                                imgImage.Save(ms, Imaging.ImageFormat.Jpeg)
-                                Donnees = New Byte(ms.Length) {}
+                                Using imgImage As Image = Image.FromFile(Nom_Fichier_Temporaire)
+                                    imgImage.Save(ms, Imaging.ImageFormat.Jpeg)
+                                End Using
+                                Donnees = New Byte(ms.Length - 1) {}
                                 ms.Position = 0
                                 ms.Read(Donnees, 0, ms.Length)
                                 ms.Close()
@@ -646,20 +647,22 @@ Partial Public Class Synchronisation_Contact
                     Try
                         Dim Dossier_Stocker_Image As String = Environment.GetEnvironmentVariable("TEMP")
                         Dim donnees() As Byte = .Image
-                        Dim ms As New MemoryStream(donnees)
-                        Dim returnImage As System.Drawing.Image = Image.FromStream(ms)
+                        Using ms As New MemoryStream(donnees)
+                            Using returnImage As System.Drawing.Image = Image.FromStream(ms)
 
-                        ' The temp file name is built from FullName with invalid file-name
-                        ' characters removed. Spaces are then removed from the combined path. For
-                        ' example, "Jean Dupont" gives "ImageContactJeanDupont.jpg". A failure
-                        ' here shows a message and the export continues without a picture.
-                        Dim nomFichier As String = "ImageContact" & _Contact.FullName & ".jpg"
-                        For i As Integer = 0 To Path.GetInvalidFileNameChars.Length - 1 Step 1
-                            nomFichier = nomFichier.Replace(Path.GetInvalidFileNameChars(i), "")
-                        Next
-                        Dim Nom_Fichier_Temporaire As String = System.IO.Path.Combine(Dossier_Stocker_Image, nomFichier).Replace(" ", "")
-                        returnImage.Save(Nom_Fichier_Temporaire)
-                        _Contact.AddPicture(Nom_Fichier_Temporaire)
+                                ' The temp file name is built from FullName with invalid file-name
+                                ' characters removed. Spaces are then removed from the file name. For
+                                ' example, "Jean Dupont" gives "ImageContactJeanDupont.jpg". A failure
+                                ' here shows a message and the export continues without a picture.
+                                Dim nomFichier As String = "ImageContact" & _Contact.FullName & ".jpg"
+                                For i As Integer = 0 To Path.GetInvalidFileNameChars.Length - 1 Step 1
+                                    nomFichier = nomFichier.Replace(Path.GetInvalidFileNameChars(i), "")
+                                Next
+                                Dim Nom_Fichier_Temporaire As String = System.IO.Path.Combine(Dossier_Stocker_Image, nomFichier.Replace(" ", ""))
+                                returnImage.Save(Nom_Fichier_Temporaire)
+                                _Contact.AddPicture(Nom_Fichier_Temporaire)
+                            End Using
+                        End Using
                     Catch ex As Exception
                         XtraMessageBox.Show("Un problème a été rencontré, en voici un descriptif : " & vbCrLf & vbCrLf & ex.Message & vbCrLf &
                                             "Impossible d'ajouter l'image.", Me.Name & " [ExporterContactVersOutlook]",
