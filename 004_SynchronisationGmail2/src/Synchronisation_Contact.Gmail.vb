@@ -306,6 +306,7 @@ Partial Public Class Synchronisation_Contact
                     Next
                 End If
             Next
+            Return True
         Catch ex As Exception
             XtraMessageBox.Show(ex.Message, "SupprimerContactsEXTENTEDPROPERTIESGmail", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -458,20 +459,19 @@ Partial Public Class Synchronisation_Contact
                                         Dim DateDerniereModificationValnenia As Date = R.DateModifInfosContactspourSynchro
                                         Dim DateDeDernierUpdateGmail As Date = currentContact.Updated
                                         ' Both spans are measured from m_DateDerniere_Synchro.
-                                        ' With a last synchronisation at 10:00 and a delay of 5
-                                        ' minutes, a Valnenia change at 10:07 gives 7 minutes and
-                                        ' Gmail is updated, while a change at 10:03 gives 3 and
-                                        ' nothing is updated. Changes dated before the last
-                                        ' synchronisation give negative spans and never qualify.
+                                        ' With a last synchronisation at 10:00, a Valnenia change
+                                        ' at 10:03 gives 3 minutes and Gmail is updated. Changes
+                                        ' dated before the last synchronisation give negative
+                                        ' spans and never qualify.
                                         Dim TimeSpanValnenia As TimeSpan = DateDerniereModificationValnenia.Subtract(m_DateDerniere_Synchro)
 
                                         Dim TimeSpanGmail As TimeSpan = DateDeDernierUpdateGmail.Subtract(m_DateDerniere_Synchro)
 
                                         'Verifier si modif dans Gmail
-                                        If TimeSpanValnenia.Days > 0 Or TimeSpanValnenia.TotalMinutes >= mOptionsSynchroContactGmail.Delai_Minutes_Entre_Synchro Then
+                                        If TimeSpanValnenia.Ticks > 0 Then
                                             StrDernierLogContacts.Append("     => MAJ du contact Gmail" & vbCrLf)
                                             MajContactGmail(currentContact, R, False, False)
-                                        ElseIf TimeSpanGmail.Days > 0 Or TimeSpanGmail.TotalMinutes >= mOptionsSynchroContactGmail.Delai_Minutes_Entre_Synchro Then
+                                        ElseIf TimeSpanGmail.Ticks > 0 Then
                                             StrDernierLogContacts.Append("     => MAJ du contact Valnenia" & vbCrLf)
                                             MajContactValnenia(currentContact, R, False)
                                             m_NbContactsValneniamodif += 1

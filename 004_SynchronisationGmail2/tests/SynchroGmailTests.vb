@@ -184,6 +184,21 @@ Public Class SynchroGmailTests
         Assert.Equal(2, m_str_Messages.Count)
     End Sub
 
+    ''' <summary>Un changement de la base fait moins de « délai » minutes après la passe précédente part vers Gmail.</summary>
+    <Fact>
+    Public Sub UnChangementPeuApresLaPassePrecedentePartVersGmail()
+        Dim cr = Compte("proche.s2@gmail.com")
+        Synchroniser("proche.s2@gmail.com")
+        Dim dateDerniere = Now.AddMinutes(-10)
+        Executer("UPDATE SYNCHRO_GMAIL SET LastmailUpdate = @p0 WHERE Compte = 'proche.s2@gmail.com'", dateDerniere)
+        Executer("UPDATE CONTACT SET Tel_Bureau = '0988888888', DateModifInfosContactspourSynchro = @p0 WHERE Nom = 'DUPONT'", dateDerniere.AddMinutes(3))
+
+        Synchroniser("proche.s2@gmail.com", intDelai:=5)
+
+        Assert.Equal("0988888888", ContactsDuGroupe(cr)("DUPONT Jean").PrimaryPhonenumber.Value)
+        Assert.Equal("0988888888", Executer("SELECT Tel_Bureau FROM CONTACT WHERE Nom = 'DUPONT'"))
+    End Sub
+
     ''' <summary>Les options choisissent les contacts : les archivés avec l'option, la seule catégorie choisie.</summary>
     <Fact>
     Public Sub LesArchivesEtLaCategorieChoisissentLesContacts()
