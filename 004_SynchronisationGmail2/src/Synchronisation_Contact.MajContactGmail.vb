@@ -34,6 +34,8 @@ Partial Public Class Synchronisation_Contact
                 _ContactGMail.Organizations.Clear()
                 _ContactGMail.Phonenumbers.Clear()
                 _ContactGMail.PostalAddresses.Clear()
+                _ContactGMail.ExtendedProperties.Clear()
+                _ContactGMail.GroupMembership.Clear()
                 ' Content and Author are blanked only for new contacts. Below they are set only
                 ' when the source value is present, so an existing contact keeps its old notes and
                 ' author when the source is empty.
