@@ -86,6 +86,8 @@ Public Class HistoriqueVersions
             ' Index 3 is the gray "next" image. Previous uses 0 and 1, next uses 2 and 3.
             ButtonSuivant.Enabled = False
             ButtonSuivant.ImageIndex = 3
+            ButtonPrecedent.Enabled = True
+            ButtonPrecedent.ImageIndex = 0
 
             Return True
         Catch ex As Exception

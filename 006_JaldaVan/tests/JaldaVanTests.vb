@@ -197,6 +197,12 @@ Public Class JaldaVanTests
         Assert.Equal("4 | Version 1.2 (03/03/2026)", Montre(histo))
         Assert.False(btnSuivant.Enabled)
         Assert.True(btnPrecedent.Enabled)
+
+        ' Un fichier chargé depuis la première version : Précédent revient avec la dernière.
+        btnPrecedent.PerformClick()
+        btnPrecedent.PerformClick()
+        Assert.True(histo.RemplirHistorique(EcrireFichier("histo_j2_bis.xml", CONST_HISTO)))
+        Assert.True(btnPrecedent.Enabled)
     End Sub
 
     <Fact>
