@@ -267,24 +267,26 @@ Partial Public Class Synchronisation_Contact
                     Try
                         Dim strTempFolder As String = Environment.GetEnvironmentVariable("TEMP")
                         Dim tabImage As Byte() = CType(m_ContactValnenia.Image, Byte())
-                        Dim ms As New MemoryStream(tabImage)
-                        Dim img As Image = Image.FromStream(ms)
-                        ' The file name comes from FullName, with invalid file-name characters and
-                        ' then spaces removed. For example, "Jean Dupont" becomes
-                        ' "ImageContactJeanDupont.jpg" under TEMP. Contacts with the same FullName
-                        ' reuse the same file.
-                        Dim FileNameImage As String = m_ContactOutlook.FullName
-                        For Each c As Char In Path.GetInvalidFileNameChars()
-                            Do While FileNameImage.IndexOf(c) <> -1
-                                FileNameImage = FileNameImage.Remove(FileNameImage.IndexOf(c), 1)
-                            Loop
-                        Next
+                        Using ms As New MemoryStream(tabImage)
+                            Using img As Image = Image.FromStream(ms)
+                                ' The file name comes from FullName, with invalid file-name characters and
+                                ' then spaces removed. For example, "Jean Dupont" becomes
+                                ' "ImageContactJeanDupont.jpg" under TEMP. Contacts with the same FullName
+                                ' reuse the same file.
+                                Dim FileNameImage As String = m_ContactOutlook.FullName
+                                For Each c As Char In Path.GetInvalidFileNameChars()
+                                    Do While FileNameImage.IndexOf(c) <> -1
+                                        FileNameImage = FileNameImage.Remove(FileNameImage.IndexOf(c), 1)
+                                    Loop
+                                Next
 
-                        Dim CheminImageContact As String = Path.Combine(strTempFolder, "ImageContact" & FileNameImage & ".jpg").Replace(" ", "")
+                                Dim CheminImageContact As String = Path.Combine(strTempFolder, ("ImageContact" & FileNameImage & ".jpg").Replace(" ", ""))
 
-                        img.Save(CheminImageContact)
+                                img.Save(CheminImageContact)
 
-                        m_ContactOutlook.AddPicture(CheminImageContact)
+                                m_ContactOutlook.AddPicture(CheminImageContact)
+                            End Using
+                        End Using
                     Catch ex As Exception
                         DevExpress.XtraEditors.XtraMessageBox.Show("Un problème a été rencontré, en voici un descriptif : " & vbCrLf & vbCrLf & ex.Message, "Fonctions Outlook [SyncrhoniserContactOutlook]", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
@@ -814,13 +816,13 @@ Partial Public Class Synchronisation_Contact
 
                                 Dim byteArray As Byte() = Nothing
                                 Using stream As New MemoryStream()
-                                    Dim contactImage As Image = Image.FromFile(strCheminImage)
-
                                     ' The image is re-encoded through a memory stream so the
                                     ' stored bytes are always JPEG, whatever the attachment held.
-                                    contactImage.Save(stream, Imaging.ImageFormat.Jpeg)
+                                    Using contactImage As Image = Image.FromFile(strCheminImage)
+                                        contactImage.Save(stream, Imaging.ImageFormat.Jpeg)
+                                    End Using
 
-                                    byteArray = New Byte(stream.Length) {}
+                                    byteArray = New Byte(stream.Length - 1) {}
                                     stream.Position = 0
                                     stream.Read(byteArray, 0, CInt(stream.Length))
                                     stream.Close()

@@ -275,7 +275,7 @@ finTele_interlocuteur:
                             ' The photo is re-encoded to JPEG whatever format Google returns, so
                             ' the Image column always holds JPEG bytes.
                             myImage.Save(iStream, ImageFormat.Jpeg)
-                            data = New Byte(CType(iStream.Length, Int32)) {}
+                            data = New Byte(CType(iStream.Length, Int32) - 1) {}
                             iStream.Position = 0
                             iStream.Read(data, 0, CType(iStream.Length, Int32))
                             iStream.Close()
@@ -294,7 +294,7 @@ finTele_interlocuteur:
                         Dim data As Byte() = Nothing
                         Using iStream As New MemoryStream
                             myImage.Save(iStream, ImageFormat.Jpeg)
-                            data = New Byte(CType(iStream.Length, Int32)) {}
+                            data = New Byte(CType(iStream.Length, Int32) - 1) {}
                             iStream.Position = 0
                             iStream.Read(data, 0, CType(iStream.Length, Int32))
                             iStream.Close()
