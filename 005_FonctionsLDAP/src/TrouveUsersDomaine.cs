@@ -13,7 +13,7 @@ public class TrouveUsersDomaine
     public string m_str_MessageErreur;
     public string TrouveNomLDAP(bool Blnsilence = false)
     {
-        string str;
+        string strNomDomaine;
         try
         {
             string distinguishedName = ActiveDirectorySite.GetComputerSite()
@@ -26,7 +26,7 @@ public class TrouveUsersDomaine
                 "DC=",
                 CompareMethod.Binary
             );
-            str = Strings.Replace(
+            strNomDomaine = Strings.Replace(
                 Strings.Mid(
                     distinguishedName,
                     intDebutDC + 3
@@ -43,7 +43,7 @@ public class TrouveUsersDomaine
             ProjectData.SetProjectError(ex);
             try
             {
-                str = ActiveDirectorySite.GetComputerSite().Domains[0].Name;
+                strNomDomaine = ActiveDirectorySite.GetComputerSite().Domains[0].Name;
                 ProjectData.ClearProjectError();
             }
             catch (Exception ex2)
@@ -57,11 +57,11 @@ public class TrouveUsersDomaine
                         "Erreur dans la recherche du LDAP"
                     );
                 }
-                str = "";
+                strNomDomaine = "";
                 ProjectData.ClearProjectError();
             }
         }
-        return str;
+        return strNomDomaine;
     }
 
     public UserTrouve[] ListeUsersDomaine(bool Blnsilence = false)
@@ -249,22 +249,19 @@ public class TrouveUsersDomaine
             ProjectData.SetProjectError(ex);
             if (ex.ErrorCode == -2147019886)
             {
-                ReponseCreateUser result = ReponseCreateUser.Deja_Existant;
                 ProjectData.ClearProjectError();
-                return result;
+                return ReponseCreateUser.Deja_Existant;
             }
             m_str_MessageErreur = ex.Message;
-            ReponseCreateUser result2 = ReponseCreateUser.Erreur;
             ProjectData.ClearProjectError();
-            return result2;
+            return ReponseCreateUser.Erreur;
         }
         catch (Exception ex)
         {
             ProjectData.SetProjectError(ex);
             m_str_MessageErreur = ex.Message;
-            ReponseCreateUser result3 = ReponseCreateUser.Erreur;
             ProjectData.ClearProjectError();
-            return result3;
+            return ReponseCreateUser.Erreur;
         }
     }
 
