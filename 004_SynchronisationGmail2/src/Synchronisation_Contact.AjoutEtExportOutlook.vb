@@ -605,8 +605,8 @@ Partial Public Class Synchronisation_Contact
                 If Not .IsMail_2Null Then _Contact.Email2Address = .Mail_2
                 If Not .IsMail_3Null Then _Contact.Email3Address = .Mail_3
                 If Not .IsPageWebNull Then _Contact.WebPage = .PageWeb
-                ' The numeric TypeMail is written as its text form, so 0 becomes "0".
-                If Not .IsTypeMailNull Then _Contact.Email1AddressType = .TypeMail.ToString
+                ' Mail_1 never holds an Exchange address (stored as null), so its type is SMTP.
+                If Not .IsMail_1Null Then _Contact.Email1AddressType = "SMTP"
                 If Not .IsRue_BureauNull Then _Contact.BusinessAddressStreet = .Rue_Bureau
                 If Not .IsRue_DomicileNull Then _Contact.HomeAddressStreet = .Rue_Domicile
                 If Not .IsRue_AutreNull Then _Contact.OtherAddressStreet = .Rue_Autre

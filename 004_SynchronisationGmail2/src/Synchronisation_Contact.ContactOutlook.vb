@@ -158,10 +158,9 @@ Partial Public Class Synchronisation_Contact
                     m_ContactOutlook.WebPage = m_ContactValnenia.PageWeb
                 End If
 
-                If Not m_ContactValnenia.IsTypeMailNull Then
-                    ' The numeric TypeMail value is written as its text form into
-                    ' Email1AddressType.
-                    m_ContactOutlook.Email1AddressType = m_ContactValnenia.TypeMail.ToString
+                If Not m_ContactValnenia.IsMail_1Null Then
+                    ' Mail_1 never holds an Exchange address (stored as null), so its type is SMTP.
+                    m_ContactOutlook.Email1AddressType = "SMTP"
                 End If
 
                 '----------------------------------------------------------------------------

@@ -126,13 +126,15 @@ Public Class SynchroOutlookTests
     ''' <summary>
     ''' Deux contacts dans la base, trois dans Outlook (dont un lié à la base et plus récent) : les deux
     ''' contacts Outlook sans lien entrent dans la base et sont liés, le contact que n'a pas Outlook y est
-    ''' créé, la paire liée prend les données d'Outlook ; un second passage ne change rien.
+    ''' créé, la paire liée prend les données d'Outlook ; un second passage ne change rien. L'adresse venue de la base
+    ''' est de type SMTP dans Outlook.
     ''' </summary>
     <Fact>
     Public Sub UnPassageDansLesDeuxSensPuisUnSecondNeChangeRien()
         AjouterUtilisateur("jean", True, "", "\\Dossiers personnels\Contacts")
         Dim intDupont = AjouterContact("Dupont", "Jean", False)
         Dim intBernard = AjouterContact("Bernard", "Luc", False)
+        Executer("UPDATE CONTACT SET TypeMail = 0; UPDATE CONTACT SET Mail_1 = 'luc@bernard.fr' WHERE IdContact = @p0", intBernard)
         EcrireOutlook(ContactOutlook("Dupont", "Jean", intDupont.ToString, New XElement("Email1Address", "jean@dupont.fr")),
                       ContactOutlook("Martin", "Paul", Nothing, New XElement("Categories", "Clients;")),
                       ContactOutlook("Leroy", "Anne", Nothing, New XElement("Categories", "Fournisseurs;")))
@@ -143,7 +145,7 @@ Public Class SynchroOutlookTests
         Dim contacts = LireContacts()
         Assert.Equal(4, contacts.Count)
         Assert.Equal("Dupont|Jean|jean@dupont.fr||", contacts(intDupont))
-        Assert.Equal("Bernard|Luc||0102030405|#1#;", contacts(intBernard))
+        Assert.Equal("Bernard|Luc|luc@bernard.fr|0102030405|#1#;", contacts(intBernard))
         Dim categories = CStr(Executer("SELECT Id FROM CONTACT_CATEGORIES WHERE Libelle = 'Fournisseurs'"))
         Assert.Equal(2, CInt(Executer("SELECT COUNT(*) FROM CONTACT_CATEGORIES")))
         Dim outlook = LireOutlook()
@@ -164,6 +166,8 @@ Public Class SynchroOutlookTests
         Assert.Equal(2, CInt(Executer("SELECT COUNT(*) FROM CONTACT_CATEGORIES")))
         Assert.Contains("Mise à jour du contact [Dupont, Jean] de Valnenia vers Outlook.", strJournal)
         Assert.DoesNotContain("Création", strJournal)
+        Assert.Equal({"Bernard, Luc|SMTP", "Dupont, Jean|SMTP"}, From x In XDocument.Load(m_str_Outlook).Descendants("Contact") Where x.Element("Email1AddressType") IsNot Nothing
+                                                                 Order By x.Element("FileAs").Value Select x.Element("FileAs").Value & "|" & x.Element("Email1AddressType").Value)
     End Sub
 
     ''' <summary>
