@@ -267,11 +267,8 @@ finTele_interlocuteur:
                     ' Any failure other than "not modified" is swallowed, so a photo problem never
                     ' stops the rest of the update.
                     Try
-                        Dim mStr As Stream
-                        mStr = cr.GetPhoto(ocontact)
-                        Dim myImage As Image = Image.FromStream(mStr)
                         Dim data As Byte() = Nothing
-                        Using iStream As New MemoryStream
+                        Using mStr As Stream = cr.GetPhoto(ocontact), myImage As Image = Image.FromStream(mStr), iStream As New MemoryStream
                             ' The photo is re-encoded to JPEG whatever format Google returns, so
                             ' the Image column always holds JPEG bytes.
                             myImage.Save(iStream, ImageFormat.Jpeg)
@@ -288,11 +285,8 @@ finTele_interlocuteur:
                         ' fetched straight from PhotoUri with the stored GoogleLogin token so the
                         ' row still gets the bytes.
                         myHttpWebRequest.Headers.Add("Authorization", "GoogleLogin auth=" & AuthToken)
-                        Dim myHttpWebResponse As HttpWebResponse = CType(myHttpWebRequest.GetResponse(), HttpWebResponse)
-                        Dim myResponseStream As Stream = myHttpWebResponse.GetResponseStream()
-                        Dim myImage As Image = Image.FromStream(myResponseStream)
                         Dim data As Byte() = Nothing
-                        Using iStream As New MemoryStream
+                        Using myHttpWebResponse As HttpWebResponse = CType(myHttpWebRequest.GetResponse(), HttpWebResponse), myResponseStream As Stream = myHttpWebResponse.GetResponseStream(), myImage As Image = Image.FromStream(myResponseStream), iStream As New MemoryStream
                             myImage.Save(iStream, ImageFormat.Jpeg)
                             data = New Byte(CType(iStream.Length, Int32) - 1) {}
                             iStream.Position = 0
