@@ -174,8 +174,9 @@ FinInter:
                                 Next
                                 'si on arrive là, c'est qu'on n'a pas le correspondant, on le créé
                                 Dim NewInterRow As Dst_Contacts.CONTACT_INTERLOCUTEURRow = Dst_Contacts1.CONTACT_INTERLOCUTEUR.NewCONTACT_INTERLOCUTEURRow
-                                NewInterRow.Libelle = pn.Label
-                                NewInterRow.Telephone = Tel
+                                ' Created as the lookup above reads it: without the mobile marker.
+                                NewInterRow.Libelle = Replace(pn.Label, " (M)", "", Compare:=CompareMethod.Text)
+                                If InStr(pn.Label, "(M)", CompareMethod.Text) <> 0 Then NewInterRow.TelMobile = Tel Else NewInterRow.Telephone = Tel
                                 NewInterRow.IdContact = IdContact
                                 Dst_Contacts1.CONTACT_INTERLOCUTEUR.Rows.Add(NewInterRow)
                             End If

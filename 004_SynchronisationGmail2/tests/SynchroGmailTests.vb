@@ -149,13 +149,15 @@ Public Class SynchroGmailTests
         ' Sans programme d'ouverture (xdg-open) sur cette machine, Process.Start échoue et un message le dit.
         Assert.Equal({"Ouvrir Journal", "Ouvrir Lien gmail"}, m_str_Messages.Select(Function(m) m.Substring(0, m.IndexOf(" : "))))
 
-        ' Un téléphone changé dans la base ; les e-mails, le téléphone et la fonction changés dans Gmail ; un contact ajouté dans Gmail,
+        ' Un téléphone changé dans la base ; les e-mails, le téléphone et la fonction changés dans Gmail, un portable d'interlocuteur
+        ' « Bureau (M) » ajouté ; un contact ajouté dans Gmail,
         ' le dernier contact de la base supprimé (son id n'est pas repris) et un contact désarchivé
         Executer("UPDATE CONTACT SET Tel_Bureau = '0999999999', DateModifInfosContactspourSynchro = @p0 WHERE Nom = 'DUPONT'", Now)
         Dim durand = contacts("DURAND Marie")
         durand.Emails.Single(Function(m) m.Primary).Address = "marie.durand@exemple.fr"
         durand.Emails.Single(Function(m) Not m.Primary).Address = "m.durand@exemple.fr"
         durand.Phonenumbers.Single.Value = "0155555555"
+        durand.Phonenumbers.Add(New PhoneNumber("0677777777") With {.Label = "Bureau (M)"})
         durand.Organizations.Single.Title = "Directrice"
         cr.Update(durand)
         Dim anne As New Contact
@@ -178,6 +180,7 @@ Public Class SynchroGmailTests
         Assert.Equal(DBNull.Value, Executer("SELECT Tel_Domicile_2 FROM CONTACT WHERE Nom = 'DURAND'"))
         Assert.Equal("Directrice", Executer("SELECT Fonction FROM CONTACT WHERE Nom = 'DURAND'"))
         Assert.Equal("Durand SARL", Executer("SELECT Societe FROM CONTACT WHERE Nom = 'DURAND'"))
+        Assert.Equal("0677777777", Executer("SELECT TelMobile FROM CONTACT_INTERLOCUTEUR WHERE Libelle = 'Bureau' AND Telephone IS NULL"))
         Assert.Equal(Executer("SELECT IdContact FROM CONTACT WHERE Nom = 'BERNARD' AND Prenom = 'Anne'").ToString, IdValnenia(contacts("BERNARD Anne")))
         Assert.Equal(Executer("SELECT IdContact FROM CONTACT WHERE Nom = 'MARTIN'").ToString, IdValnenia(contacts("MARTIN Paul")))
         Assert.True(CDate(Executer("SELECT LastmailUpdate FROM SYNCHRO_GMAIL WHERE Compte = 'contacts.s2@gmail.com'")) > datePremiere)
