@@ -317,8 +317,9 @@ Partial Public Class Synchronisation_Contact
             'Interlocuteurs
             If Me.mOptionsSynchroContactGmail.blnSynchroniserInterlocuteurs Then
                 ' An interlocutor is exported only when its Libelle is non-empty, and that label
-                ' is used for its mail and phones. These entries are added after the contact's own
-                ' ones and are never primary.
+                ' is used for its mail and phones, followed by " (M)" for its mobile as the import
+                ' reads it. These entries are added after the contact's own ones and are never
+                ' primary.
                 For Each Interlocuteur As Dst_Contacts.CONTACT_INTERLOCUTEURRow In cinters_liste
                     If Not Interlocuteur.IsLibelleNull AndAlso Not Interlocuteur.Libelle.Trim = "" Then
                         If Not Interlocuteur.IsMailNull AndAlso Not Interlocuteur.Mail.Trim = "" Then
@@ -340,7 +341,7 @@ Partial Public Class Synchronisation_Contact
                         If Not Interlocuteur.IsTelMobileNull AndAlso Not Interlocuteur.TelMobile.Trim = "" Then
                             Dim ci3 As New Google.GData.Extensions.PhoneNumber(Interlocuteur.TelMobile.Trim)
                             ci3.Primary = False
-                            ci3.Label = Interlocuteur.Libelle
+                            ci3.Label = Interlocuteur.Libelle & " (M)"
                             _ContactGMail.Phonenumbers.Add(ci3)
                         End If
 

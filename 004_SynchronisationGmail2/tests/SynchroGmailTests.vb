@@ -202,6 +202,21 @@ Public Class SynchroGmailTests
         Assert.Equal("0988888888", Executer("SELECT Tel_Bureau FROM CONTACT WHERE Nom = 'DUPONT'"))
     End Sub
 
+    ''' <summary>Un interlocuteur avec un fixe et un portable garde les deux après un aller-retour par Gmail.</summary>
+    <Fact>
+    Public Sub UnInterlocuteurGardeSonFixeEtSonPortableApresUnAllerRetour()
+        Dim cr = Compte("interlocuteur.s2@gmail.com")
+        Executer("INSERT INTO CONTACT_INTERLOCUTEUR (Libelle, IdContact, Telephone, TelMobile) SELECT 'Paul', IdContact, '0633333333', '0644444444' FROM CONTACT WHERE Nom = 'DURAND'")
+        Synchroniser("interlocuteur.s2@gmail.com")
+        Dim durand = ContactsDuGroupe(cr)("DURAND Marie")
+        durand.Organizations.Single.Title = "Directrice"
+        cr.Update(durand)
+
+        Synchroniser("interlocuteur.s2@gmail.com")
+
+        Assert.Equal("0633333333", Executer("SELECT Telephone FROM CONTACT_INTERLOCUTEUR WHERE Libelle = 'Paul' AND TelMobile = '0644444444'"))
+    End Sub
+
     ''' <summary>Les options choisissent les contacts : les archivés avec l'option, la seule catégorie choisie.</summary>
     <Fact>
     Public Sub LesArchivesEtLaCategorieChoisissentLesContacts()
