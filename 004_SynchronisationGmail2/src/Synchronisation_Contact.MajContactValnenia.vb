@@ -287,7 +287,9 @@ finTele_interlocuteur:
                         ' row still gets the bytes.
                         myHttpWebRequest.Headers.Add("Authorization", "GoogleLogin auth=" & AuthToken)
                         Dim data As Byte() = Nothing
-                        Using myHttpWebResponse As HttpWebResponse = CType(myHttpWebRequest.GetResponse(), HttpWebResponse), myResponseStream As Stream = myHttpWebResponse.GetResponseStream(), myImage As Image = Image.FromStream(myResponseStream), iStream As New MemoryStream
+                        Using myHttpWebResponse As HttpWebResponse = CType(myHttpWebRequest.GetResponse(), HttpWebResponse),
+                              myResponseStream As Stream = myHttpWebResponse.GetResponseStream(),
+                              myImage As Image = Image.FromStream(myResponseStream), iStream As New MemoryStream
                             myImage.Save(iStream, ImageFormat.Jpeg)
                             data = New Byte(CType(iStream.Length, Int32) - 1) {}
                             iStream.Position = 0
